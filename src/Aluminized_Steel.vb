@@ -17,7 +17,7 @@ Public Class Aluminized_Steel
         Dim Life As Single = 0
         Dim Gage_Index As Integer = 1
 
-        _Aluminized_Steel.Material = "Aluminized Steel"
+        _Aluminized_Steel.Pipe_Type = "Aluminized Steel"
         _Aluminized_Steel.Structural_Type = "CASP/SRASP"
 
         ' The loop ends only through a Return. Gage_Index reaching 6 forces the failure branch, so
@@ -196,7 +196,7 @@ Public Class Aluminized_Steel
     Private Shared Function Aluminized_Steel_Structural(ByVal Sendback As Environmental_Results) As Environmental_Results
         If Mannings Then
             'Can't use SRASP in larger sizes
-            Sendback.Material = "Aluminized Steel - Spiral Rib"
+            Sendback.Pipe_Type = "Aluminized Steel - Spiral Rib"
             Sendback.Structural_Type = "SRASP"
             Dim Gage As Integer = Sendback.Gage
 
@@ -342,7 +342,7 @@ Public Class Aluminized_Steel
             End While
             Return Sendback
         Else
-            Sendback.Material = "Aluminized Steel"
+            Sendback.Pipe_Type = "Aluminized Steel"
             Sendback.Structural_Type = "CASP"
             Dim Gage As Integer = Sendback.Gage
 
@@ -578,7 +578,7 @@ Public Class Aluminized_Steel
     ''' a diameter's gauge ends unavailable. Example: starting at 12 with a 24 in. diameter.
     ''' </summary>
     Private Shared Function Aluminized_Steel_Structural_Arch(ByVal Sendback As Environmental_Results) As Environmental_Results
-        Sendback.Material = "Aluminized Steel - Spiral Rib - Arch"
+        Sendback.Pipe_Type = "Aluminized Steel - Spiral Rib - Arch"
         Sendback.Structural_Type = "SRASPA"
         Dim Gage As Integer = Sendback.Gage
 

@@ -23,7 +23,7 @@ Public Class Aluminum
         Dim loopbreaker As Integer = 1
 
         'Set The Lining Combobox Value
-        results.Liner_Category = "Aluminum"
+        results.Pipe_Type = "Aluminum"
         ' Stays as "CAP/SRAP" when every gauge fails environmental; Aluminum_Structural replaces
         ' it with "SRAP" or "CAP" on the passing path.
         results.Structural_Type = "CAP/SRAP"
@@ -215,7 +215,7 @@ Public Class Aluminum
 
                 'MANNINGS
                 'SRAP
-                Sendback.Liner_Category = "Aluminum - Spiral Rib"
+                Sendback.Pipe_Type = "Aluminum - Spiral Rib"
                 Sendback.Structural_Type = "SRAP"
 
 
@@ -402,7 +402,7 @@ Public Class Aluminum
             Case False
                 'NON-MANNINGS
                 'CAP Only
-                Sendback.Liner_Category = "Aluminum"
+                Sendback.Pipe_Type = "Aluminum"
                 Sendback.Structural_Type = "CAP"
 
                 ' Pitch 0 sizes the 2-2/3 x 1/2 in. profile and 1 sizes the 3 x 1 in. profile. Any

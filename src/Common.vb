@@ -176,4 +176,12 @@ Public Class Common
         End Get
     End Property
 
+    ''' <summary>
+    ''' Corrugation profile, compared with FrmMain.Pitch: 0 is 2-2/3 x 1/2 in., 1 is 3 x 1 in.
+    ''' </summary>
+    Public Enum Corrugation_Pitch
+        Two_Point_Sixty_Seven_By_Point_Five = 0
+        Three_By_One = 1
+    End Enum
+
 End Class

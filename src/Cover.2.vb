@@ -114,4 +114,35 @@ Partial Public Class Cover
 
         Return L_Cover
     End Function
+
+    ''' <summary>
+    ''' Maximum-cover check, run after Check_Min has passed. Cover_Max gets the largest height of
+    ''' fill over the pipe, in inches, and Passed_Cover turns False when the same computed cover
+    ''' that Check_Min tests lies above it. A type with no maximum named here passes.
+    ''' </summary>
+    Public Shared Function Check_Max(Sendback As Environmental_Results) As Environmental_Results
+        Dim Feet_Times_Diameter As Single
+        Select Case Sendback.Structural_Type
+            Case "CASP", "CSP"
+                ' NCSPA Corrugated Steel Pipe Design Manual, height of cover limits for HS-20 live
+                ' load, 2-2/3 x 1/2 in. corrugations: each gage's maximum fill in feet is this
+                ' constant over the diameter in inches (16 ga at 12 in. is 199 ft).
+                If FrmMain.Pitch <> 0 Then Return Sendback
+                Select Case Sendback.Gage
+                    Case 16 : Feet_Times_Diameter = 2388
+                    Case 14 : Feet_Times_Diameter = 2976
+                    Case 12 : Feet_Times_Diameter = 4164
+                    Case 10 : Feet_Times_Diameter = 5364
+                    Case 8 : Feet_Times_Diameter = 6552
+                    Case Else : Return Sendback
+                End Select
+            Case Else
+                Return Sendback
+        End Select
+        Sendback.Cover_Max = Int(Feet_Times_Diameter / CInt(FrmMain.txt_Diameter.Text)) * 12
+        If Calculate_Cover(FrmMain.Select_Cover_Type.Text, "Flex", FrmMain.CoverThickness.Text, FrmMain.PavementThickness.Text, Sendback) > Sendback.Cover_Max Then
+            Sendback.Passed_Cover = False
+        End If
+        Return Sendback
+    End Function
 End Class

@@ -343,10 +343,10 @@ Partial Public Class FrmMain
         Dim EnviroResults As New List(Of Environmental_Results)()
         ' Visual Basic .NET code
         For indx As Integer = LBound(Sendback) To UBound(Sendback)
-            ' An entry is dropped only when Structural_Type, b and Pipe_Result are all Nothing.
+            ' An entry is dropped only when Structural_Type, Pipe_Type and Pipe_Result are all Nothing.
             ' That covers placeholder slots no calculation replaced, such as index 10 when
             ' concrete passed cover.
-            If Not (Sendback(indx).Structural_Type Is Nothing And Sendback(indx).b Is Nothing And Sendback(indx).Pipe_Result Is Nothing) Then
+            If Not (Sendback(indx).Structural_Type Is Nothing And Sendback(indx).Pipe_Type Is Nothing And Sendback(indx).Pipe_Result Is Nothing) Then
                 EnviroResults.Add(Sendback(indx))
             End If
         Next indx
@@ -382,8 +382,8 @@ Partial Public Class FrmMain
             listItem = New ListViewItem
             If Not StructuralCheck.Checked Then
                 listItem = New ListViewItem
-                listItem.Text = String.Format("({0}) {1} {2}", Case_Result.Structural_Type, Case_Result.b, Case_Result.Pipe_Result)
-                listItem.Name = Case_Result.b
+                listItem.Text = String.Format("({0}) {1} {2}", Case_Result.Structural_Type, Case_Result.Pipe_Type, Case_Result.Pipe_Result)
+                listItem.Name = Case_Result.Pipe_Type
                 ' For a numeric field, comparing with Nothing means comparing with 0. A zero
                 ' service life therefore goes to Fail, and a zero gage shows blank. Failing
                 ' entries get no sub-items, so their columns stay empty.
@@ -410,11 +410,11 @@ Partial Public Class FrmMain
                 ' For a String, comparing with Nothing is the same as comparing with "". An empty
                 ' class therefore also omits the "CL" suffix.
                 If Not Case_Result.Pipe_Concrete_Class = Nothing Then
-                    listItem.Text = String.Format("({0}) {1} {2}, CL {3}", Case_Result.Structural_Type, Case_Result.b, Case_Result.Pipe_Result, Case_Result.Pipe_Concrete_Class)
-                    listItem.Name = Case_Result.b
+                    listItem.Text = String.Format("({0}) {1} {2}, CL {3}", Case_Result.Structural_Type, Case_Result.Pipe_Type, Case_Result.Pipe_Result, Case_Result.Pipe_Concrete_Class)
+                    listItem.Name = Case_Result.Pipe_Type
                 Else
-                    listItem.Text = String.Format("({0}) {1} {2}", Case_Result.Structural_Type, Case_Result.b, Case_Result.Pipe_Result)
-                    listItem.Name = Case_Result.b
+                    listItem.Text = String.Format("({0}) {1} {2}", Case_Result.Structural_Type, Case_Result.Pipe_Type, Case_Result.Pipe_Result)
+                    listItem.Name = Case_Result.Pipe_Type
                 End If
                 ' An entry that passes environmental and structural checks but fails cover still
                 ' shows its gage and life. It lands in the Fail group, marked "Fail" in the cover
@@ -456,8 +456,8 @@ Partial Public Class FrmMain
         Message.Show()
         Message.TextBox1.Clear()
         With Message.TextBox1
-            If Not Sendback(ListView1.SelectedItems(0).Index).b = Nothing Then
-                Dim findD As String = Sendback(ListView1.SelectedItems(0).Index).b 'found this line is not in messagebox but this is the variable that shows what this design is i.e. North Illinois River 12 x 8
+            If Not Sendback(ListView1.SelectedItems(0).Index).Pipe_Type = Nothing Then
+                Dim findD As String = Sendback(ListView1.SelectedItems(0).Index).Pipe_Type 'found this line is not in messagebox but this is the variable that shows what this design is i.e. North Illinois River 12 x 8
                 .Text &= findD & Chr(13) & Chr(10) & Chr(13) & Chr(10)
                 ' Each block appends its text and then selects it with Find to apply a font.
                 ' Alignment set on a selection applies to its whole paragraph.
@@ -551,7 +551,7 @@ Partial Public Class FrmMain
             .Select(0, 0)
         End With
         Message.Show()
-        ' The window title is the design name b, which is empty if b is empty.
-        Message.Text = Sendback(ListView1.SelectedItems(0).Index).b
+        ' The window title is the design name Pipe_Type, which is empty if Pipe_Type is empty.
+        Message.Text = Sendback(ListView1.SelectedItems(0).Index).Pipe_Type
     End Sub
 End Class

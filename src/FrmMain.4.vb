@@ -54,6 +54,26 @@ Partial Public Class FrmMain
 
     End Sub
 
+    Private Sub Print_SteelCasing()
+        Print_Document(PrintDocument2)
+    End Sub
+
+    ''' <summary>
+    ''' Prints a report with the saved page settings and the margins that Print Preview sets, on
+    ''' the printer chosen in PrintDialog1. Cancel prints nothing.
+    ''' </summary>
+    Private Sub Print_Document(ByVal Document As PrintDocument)
+        Document.DefaultPageSettings = My.Settings.Page
+        Document.DefaultPageSettings.Margins.Top = 50
+        Document.DefaultPageSettings.Margins.Bottom = 50
+        Document.DefaultPageSettings.Margins.Left = 100
+        Document.DefaultPageSettings.Margins.Right = 50
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            Document.PrinterSettings = PrintDialog1.PrinterSettings
+            Document.Print()
+        End If
+    End Sub
+
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         ' Returns to the service life estimator view. The two menu checks are set together so

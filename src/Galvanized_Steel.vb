@@ -15,7 +15,7 @@ Public Class Galvanized_Steel
         Mannings = type
         Dim Return_Value As New Environmental_Results
         Dim Caclulated_ServiceLife As Single = 0
-        Return_Value.Structural_Material = "Galvanized Steel"
+        Return_Value.Pipe_Type = "Galvanized Steel"
         Return_Value.Structural_Type = "CSP/SRSP"
         ' Gauges are tried from thinnest (16) to thickest (8), so the first one whose life meets
         ' the required years is the lightest that passes. The sixth pass means none did.
@@ -181,7 +181,7 @@ Public Class Galvanized_Steel
         Dim Rib_Dia As Integer
         Dim Rib_Dia14 As Integer
         If Mannings = False Then
-            Sendback.Structural_Material = "Galvanized Steel"
+            Sendback.Pipe_Type = "Galvanized Steel"
             Sendback.Structural_Type = "CSP"
             Dim z As Integer = Sendback.Gage
             Select Case FrmMain.Pitch
@@ -427,7 +427,7 @@ Public Class Galvanized_Steel
                     Return Sendback
             End Select
         Else
-            Sendback.Structural_Material = "Galvanized Steel - Spiral Rib"
+            Sendback.Pipe_Type = "Galvanized Steel - Spiral Rib"
             Sendback.Structural_Type = "SRSP"
             Dim z As Integer = Sendback.Gage
             Do While Not Sendback.Passed_Structural

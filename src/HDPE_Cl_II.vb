@@ -6,7 +6,7 @@ Public Class HDPE_Cl_II
     Public Shared Function Gage_Calculations() As Environmental_Results
         Dim Results As New Environmental_Results
         Dim NumericServiceLife As Integer = 100
-        Results.Pipe_Material = "High Density Polyethylene, CL  II"
+        Results.Pipe_Type = "High Density Polyethylene, CL  II"
         Results.Structural_Type = "HDPE"
 
         ' Any required life above 100 fails before diameter is looked at. CInt throws on

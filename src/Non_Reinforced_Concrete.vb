@@ -6,7 +6,7 @@ Public Class Non_Reinforced_Concrete
     Public Shared Function Gage_Calculations() As Environmental_Results
         Dim Results As New Environmental_Results
 
-        Results.Pipe_Material = "Non-Reinforced Concrete"
+        Results.Pipe_Type = "Non-Reinforced Concrete"
         Results.Structural_Type = "NRCP"
 
         Try

@@ -5,7 +5,7 @@ Public Class PVC
     Public Shared Function Gage_Calculations() As Environmental_Results
         Dim Results As New Environmental_Results
         Dim NumericServiceLife As Integer = 100
-        Results.Pipe_Material = "Polyvinyl Chloride, ASTM F-949"
+        Results.Pipe_Type = "Polyvinyl Chloride, ASTM F-949"
         Results.Structural_Type = "PVC"
 
         ' Requirements above 100 years fail before diameter is checked. Non-numeric text makes

@@ -6,7 +6,7 @@ Public Class SRPE
     Public Shared Function Gage_Calculations() As Environmental_Results
         Dim Results As New Environmental_Results
         Dim NumericServiceLife As Integer = 100
-        Results.Pipe_Material = "Steel Reinforced Polyethylene Pipe"
+        Results.Pipe_Type = "Steel Reinforced Polyethylene Pipe"
         Results.Structural_Type = "SRPE"
 
         If CInt(FrmMain.ServiceLifeSelector.Text) <= NumericServiceLife Then

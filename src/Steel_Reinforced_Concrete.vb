@@ -11,7 +11,7 @@ Public Class Steel_Reinforced_Concrete
 		Dim EC As Integer = 0
 		Dim MinThick As Double = 0
 
-		Results.Pipe_Material = "Steel-Reinforced Concrete"
+		Results.Pipe_Type = "Steel-Reinforced Concrete"
 		Results.Structural_Type = "RCP"
 
 		If FrmMain.Ellipse = True Then
