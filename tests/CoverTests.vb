@@ -1,0 +1,27 @@
+Public Class CoverTests
+
+    <Fact>
+    Public Sub Check_Max_FailsCorrugatedSteelAboveItsMaximumFill()
+        Dim Form = MainForm()
+        Form.Pitch = 0
+        Form.txt_Diameter.Text = "36"
+        Form.Select_Cover_Type.Text = "Flexible Pavement"
+        Form.PavementThickness.Text = "0"
+        Dim Pipe As New CSLE.Environmental_Results With {.Structural_Type = "CSP", .Gage = 16, .Structural_Dimension = 36, .Passed_Cover = True}
+
+        ' 16 gage at 36 in. allows 66 ft (792 in.) of fill over the pipe.
+        Form.CoverThickness.Text = "828"
+        CSLE.Cover.Check_Max(Pipe)
+        Assert.Equal(792.0F, Pipe.Cover_Max)
+        Assert.True(Pipe.Passed_Cover)
+
+        Form.CoverThickness.Text = "829"
+        CSLE.Cover.Check_Max(Pipe)
+        Assert.False(Pipe.Passed_Cover)
+
+        Dim Plastic As New CSLE.Environmental_Results With {.Structural_Type = "HDPE", .Structural_Dimension = 36, .Passed_Cover = True}
+        CSLE.Cover.Check_Max(Plastic)
+        Assert.True(Plastic.Passed_Cover)
+    End Sub
+
+End Class
