@@ -28,6 +28,14 @@ Namespace My
 #End If
 #End Region
 
+        ' Mono writes a setting that was never set as empty, so each one is set to its value first.
+        Public Overrides Sub Save()
+            For Each Setting As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(Setting.Name) = Me(Setting.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
 #If _MyType = "WindowsForms" Then
