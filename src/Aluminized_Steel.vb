@@ -133,7 +133,7 @@ Public Class Aluminized_Steel
         ' The text is converted implicitly to Double, and non-numeric text throws here.
         pH = frmMain.txt_pH.Text
 
-        ' Below pH 5 and at or above 9, the multiplier is 0, so every gauge lasts 0 years.
+        ' Below pH 5 and above 9, the multiplier is 0, so every gauge lasts 0 years.
         ' Gage_Calculations then reaches its failure branch unless the required life is 0.
         If pH < 5 Then
             pH_Multi = 0
@@ -143,17 +143,18 @@ Public Class Aluminized_Steel
             ' this range.
             pH_Multi = 50 * _
             (Math.Log(CInt(frmMain.txt_Resistivity.Text)) / Math.Log(10) - Math.Log(2160 - 2490 * (Math.Log(frmMain.txt_pH.Text) / Math.Log(10))) / Math.Log(10))
-        ElseIf pH >= 7 And pH < 8.6 Then
+        ElseIf pH >= 7 And pH <= 8.5 Then
             ' 1.7459 is the first branch's subtracted term at pH 7: 2160 − 2490 × log10(7) ≈ 55.7,
             ' and log10(55.7) ≈ 1.7459. So the first two branches meet at pH 7.
             pH_Multi = 50 * _
             (Math.Log(CInt(frmMain.txt_Resistivity.Text)) / Math.Log(10) - 1.7459)
-        ElseIf pH >= 8.6 And pH < 9 Then
-            ' The argument 7 − 4 × (pH − 8.5) runs from 6.6 at pH 8.6 down to 5.0 at pH 9. That
-            ' keeps the log term between about 119.5 and 419.6, always positive.
+        ElseIf pH > 8.5 And pH <= 9 Then
+            ' The argument 7 − 4 × (pH − 8.5) runs from 7 at pH 8.5, where this band meets the
+            ' middle one, down to 5.0 at pH 9. That keeps the log term between about 55.7 and
+            ' 419.6, always positive.
             pH_Multi = 50 * _
             (Math.Log10(CInt(frmMain.txt_Resistivity.Text)) - Math.Log10((2160 - (2490 * Math.Log10((7 - 4 * ((CDbl(frmMain.txt_pH.Text)) - 8.5)))))))
-        ElseIf pH >= 9 Then
+        ElseIf pH > 9 Then
             pH_Multi = 0
         End If
 

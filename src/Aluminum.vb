@@ -327,9 +327,6 @@ Public Class Aluminum
                                     Sendback.Gage = i
                                     Sendback.ServiceLife = Calculate_ServiceLife(i)
                                     Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
-                                    ' Both the SRAP 12 gauge and 10 gauge branches warn at 60 in.
-                                    ' only. The 10 gauge branch also accepts 66 in. without the
-                                    ' warning.
                                     If CInt(FrmMain.txt_Diameter.Text) = 60 Then
                                         Sendback.Structural_Warning = SRAP_DR
                                     Else : Sendback.Structural_Warning = Nothing
@@ -358,7 +355,7 @@ Public Class Aluminum
                                     Sendback.Gage = i
                                     Sendback.ServiceLife = Calculate_ServiceLife(i)
                                     Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
-                                    If CInt(FrmMain.txt_Diameter.Text) = 60 Then
+                                    If CInt(FrmMain.txt_Diameter.Text) = 66 Then
                                         Sendback.Structural_Warning = SRAP_DR
                                     Else : Sendback.Structural_Warning = Nothing
                                     End If

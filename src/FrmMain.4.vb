@@ -444,7 +444,7 @@ Partial Public Class FrmMain
 #Region "Calculate Casing Pipe Service Life"
 
         'Service Life Calculation =================
-        text = "3) DETERMINE CASING PIPE SERVICE LIFE"
+        text = "4) DETERMINE CASING PIPE SERVICE LIFE"
         e.Graphics.DrawString(text, FontItem, Brushes.Black, leftMargin, yHeader)
         yHeader = yHeader + FontItem.Height + 5
 
