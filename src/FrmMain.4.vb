@@ -59,19 +59,25 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Prints a report with the saved page settings and the margins that Print Preview sets, on
-    ''' the printer chosen in PrintDialog1. Cancel prints nothing.
+    ''' Prints a report on the printer chosen in PrintDialog1. Cancel prints nothing.
     ''' </summary>
     Private Sub Print_Document(ByVal Document As PrintDocument)
+        Set_Page(Document)
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            Document.PrinterSettings = PrintDialog1.PrinterSettings
+            Document.Print()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Gives a report the saved page settings with the margins that Print Preview sets.
+    ''' </summary>
+    Friend Sub Set_Page(ByVal Document As PrintDocument)
         Document.DefaultPageSettings = My.Settings.Page
         Document.DefaultPageSettings.Margins.Top = 50
         Document.DefaultPageSettings.Margins.Bottom = 50
         Document.DefaultPageSettings.Margins.Left = 100
         Document.DefaultPageSettings.Margins.Right = 50
-        If PrintDialog1.ShowDialog() = DialogResult.OK Then
-            Document.PrinterSettings = PrintDialog1.PrinterSettings
-            Document.Print()
-        End If
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -495,6 +501,7 @@ Partial Public Class FrmMain
 
     Private Sub SlTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SlTextBox.KeyPress
         If (e.KeyChar = Microsoft.VisualBasic.ChrW(13)) Then
+            btnOK_Click(sender, e)
         End If
     End Sub
 

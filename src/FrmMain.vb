@@ -227,6 +227,94 @@ Partial Public Class FrmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Ticked, the structural input window opens with its inputs enabled; unticked, it closes with
+    ''' its summary.
+    ''' </summary>
+    Private Sub StructuralCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StructuralCheck.CheckedChanged
+        StCheckPanel.Visible = StructuralCheck.Checked
+        Select_Cover_Type.Enabled = StructuralCheck.Checked
+        CoverThickness.Enabled = StructuralCheck.Checked
+        ShowSTWindow.Visible = False
+        Label18.Visible = False
+        Label19.Visible = False
+        Label20.Visible = False
+        Label21.Visible = False
+        Label22.Visible = False
+        Label23.Visible = False
+        ' The sketch is drawn only while the check is ticked.
+        PictureBox1.Image = CoverPicture(5.5, Select_Cover_Type.Text, Color.LightSkyBlue, 46, 34)
+        hasChanged = True
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then Save_Inputs(SaveFileDialog1.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the inputs as plain text, one Name=Value line each, named like the settings that
+    ''' FrmMain_FormClosing stores.
+    ''' </summary>
+    Friend Sub Save_Inputs(ByVal FileName As String)
+        System.IO.File.WriteAllLines(FileName, New String() { _
+            "DesignLife=" & ServiceLifeSelector.Text, _
+            "Mannings12=" & Mannings12.Checked, _
+            "Mannings20=" & Mannings20.Checked, _
+            "pH=" & txt_pH.Text, _
+            "Resistivity=" & txt_Resistivity.Text, _
+            "Chlorides=" & txt_Chlorides.Text, _
+            "Sulfates=" & txt_Sulfates.Text, _
+            "Diameter=" & txt_Diameter.Text, _
+            "StructuralCheck=" & StructuralCheck.Checked, _
+            "CoverType=" & Select_Cover_Type.Text, _
+            "CoverMin=" & txtCover_Min.Text})
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then Open_Inputs(OpenFileDialog1.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Reads a file that Save_Inputs wrote back into the controls that Form1_Load fills. A line
+    ''' with another name is passed over.
+    ''' </summary>
+    Friend Sub Open_Inputs(ByVal FileName As String)
+        For Each Line As String In System.IO.File.ReadAllLines(FileName)
+            Dim Value As String = Mid(Line, InStr(Line, "=") + 1)
+            Select Case Split(Line, "=")(0)
+                Case "DesignLife" : ServiceLifeSelector.Text = Value
+                Case "Mannings12" : Mannings12.Checked = CBool(Value)
+                Case "Mannings20" : Mannings20.Checked = CBool(Value)
+                Case "pH" : txt_pH.Text = Value
+                Case "Resistivity" : txt_Resistivity.Text = Value
+                Case "Chlorides" : txt_Chlorides.Text = Value
+                Case "Sulfates" : txt_Sulfates.Text = Value
+                Case "Diameter" : txt_Diameter.Text = Value
+                Case "StructuralCheck" : StructuralCheck.Checked = CBool(Value)
+                Case "CoverType" : Select_Cover_Type.Text = Value
+                Case "CoverMin" : CoverThickness.Text = Value
+            End Select
+        Next
+    End Sub
+
+    Private Sub AboutCulvertServiceLifeEstimatorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutCulvertServiceLifeEstimatorToolStripMenuItem.Click
+        With My.Application.Info
+            MsgBox(.Title & vbNewLine & "Version " & .Version.ToString & vbNewLine & .Copyright & vbNewLine & vbNewLine & .Description, MsgBoxStyle.Information, "About " & .Title)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Every 5 seconds the hint box shows the next of Common's hints.
+    ''' </summary>
+    Private Sub Timer1_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Timer1.Elapsed
+        Select Case TextBox1.Text
+            Case HighLight_Hint : TextBox1.Text = Red_HighLight_Hint
+            Case Red_HighLight_Hint : TextBox1.Text = Yellow_Highlight_Hint
+            Case Yellow_Highlight_Hint : TextBox1.Text = Doubble_Click_Hint
+            Case Else : TextBox1.Text = HighLight_Hint
+        End Select
+    End Sub
+
     Private Sub pH_Scroll_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles pH_Scroll.Scroll
         ' The text box only receives the whole-number scroll value. Its TextChanged handler then
         ' validates the value and colours the box.

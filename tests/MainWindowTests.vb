@@ -1,0 +1,92 @@
+Imports System.Drawing.Printing
+
+Public Class MainWindowTests
+
+    <Fact>
+    Public Sub StructuralCheck_OpensCoverInputs_AndCalculateFillsCoverColumn()
+        Dim Form = MainForm()
+        Form.StructuralCheck.Checked = True
+        Assert.True(Form.StCheckPanel.Visible)
+        Assert.True(Form.Select_Cover_Type.Enabled And Form.CoverThickness.Enabled)
+        Assert.False(Form.ShowSTWindow.Visible)
+
+        Form.CoverThickness.Text = "100"
+        Form.OK.PerformClick()
+        Dim Covers As New List(Of String)
+        For Each Item As ListViewItem In Form.ListView1.Items
+            If Item.SubItems.Count > 3 Then Covers.Add(Item.SubItems(3).Text)
+        Next
+        Assert.Contains("Pass", Covers)
+        Assert.All(Covers, Sub(Cover) Assert.Contains(Cover, {"Pass", "Fail"}))
+
+        Form.StructuralCheck.Checked = False
+        Assert.False(Form.StCheckPanel.Visible Or Form.ShowSTWindow.Visible Or Form.Label18.Visible)
+        Assert.False(Form.CoverThickness.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub PageSetupChoice_AndReportPrintOfLastResults()
+        Dim Form = MainForm()
+        Form.StructuralCheck.Checked = True
+        Form.OK.PerformClick()
+        Form.PageSetupDialog1.PageSettings = New PageSettings With {.Landscape = True}
+        Form.Store_Page_Setup()
+        Form.Set_Page(Form.PrintDocument1)
+        Assert.True(Form.PrintDocument1.DefaultPageSettings.Landscape)
+        Assert.Equal(100, Form.PrintDocument1.DefaultPageSettings.Margins.Left)
+
+        Dim Preview As New PreviewPrintController
+        Form.PrintDocument1.PrintController = Preview
+        Form.PrintDocument1.Print()
+        Assert.Single(Preview.GetPreviewPageInfo())
+        CSLE.My.Settings.Page = New PageSettings
+    End Sub
+
+    <Fact>
+    Public Sub SaveThenOpen_BringsBackTheInputs()
+        Dim Form = MainForm()
+        Form.txt_pH.Text = "6.5"
+        Form.txt_Diameter.Text = "48"
+        Form.Mannings20.Checked = True
+        Form.ServiceLifeSelector.Text = "50"
+        Dim File = IO.Path.GetTempFileName()
+        Form.Save_Inputs(File)
+        IO.File.AppendAllText(File, "Unknown=1" & vbNewLine & "no equals sign" & vbNewLine)
+
+        Form = MainForm()
+        Form.Open_Inputs(File)
+        IO.File.Delete(File)
+        Assert.Equal("6.5", Form.txt_pH.Text)
+        Assert.Equal("48", Form.txt_Diameter.Text)
+        Assert.True(Form.Mannings20.Checked And Not Form.Mannings12.Checked)
+        Assert.Equal("50", Form.ServiceLifeSelector.Text)
+        Assert.Equal("2500", Form.txt_Resistivity.Text)
+    End Sub
+
+    <Fact>
+    Public Sub HintBox_ShowsEachHintInTurn()
+        Dim Form = MainForm()
+        Form.TextBox1.Text = ""
+        Dim Shown As New List(Of String)
+        Form.Timer1.Interval = 20
+        Dim Until = Date.Now.AddSeconds(5)
+        While Shown.Count < 5 And Date.Now < Until
+            Application.DoEvents()
+            If Shown.Count = 0 OrElse Shown(Shown.Count - 1) <> Form.TextBox1.Text Then Shown.Add(Form.TextBox1.Text)
+        End While
+        Form.Timer1.Interval = 5000
+        Shown.RemoveAt(0)
+        Assert.Equal(New List(Of String)({CSLE.Common.HighLight_Hint, CSLE.Common.Red_HighLight_Hint, CSLE.Common.Yellow_Highlight_Hint, CSLE.Common.Doubble_Click_Hint}), Shown)
+    End Sub
+
+    <Fact>
+    Public Sub EnterInServiceLifeBox_FillsMetalThickness()
+        Dim Form = MainForm()
+        Form.OK.PerformClick()
+        Form.CmtTextBox.Text = ""
+        Form.SlTextBox.Text = "40"
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.SlTextBox, {New KeyPressEventArgs(ChrW(13))})
+        Assert.Equal(Format(0.168 / (CSLE.Galvanized_Steel.Calculate_ServiceLife(8) - 10) * 40, "n2"), Form.CmtTextBox.Text)
+    End Sub
+
+End Class
