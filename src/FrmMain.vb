@@ -232,16 +232,11 @@ Partial Public Class FrmMain
     ''' its summary.
     ''' </summary>
     Private Sub StructuralCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StructuralCheck.CheckedChanged
+        ' Opening the window hides its button and summary; unticked, the window closes again.
+        ShowSTWindow_Click(sender, e)
         StCheckPanel.Visible = StructuralCheck.Checked
         Select_Cover_Type.Enabled = StructuralCheck.Checked
         CoverThickness.Enabled = StructuralCheck.Checked
-        ShowSTWindow.Visible = False
-        Label18.Visible = False
-        Label19.Visible = False
-        Label20.Visible = False
-        Label21.Visible = False
-        Label22.Visible = False
-        Label23.Visible = False
         ' The sketch is drawn only while the check is ticked.
         PictureBox1.Image = CoverPicture(5.5, Select_Cover_Type.Text, Color.LightSkyBlue, 46, 34)
         hasChanged = True
