@@ -66,16 +66,24 @@ Public Class MainWindowTests
     <Fact>
     Public Sub HintBox_ShowsEachHintInTurn()
         Dim Form = MainForm()
+        Form.Timer1.Stop()
+        Form.Timer1.AutoReset = False
+        Form.Timer1.Interval = 10
+        Application.DoEvents()
         Form.TextBox1.Text = ""
         Dim Shown As New List(Of String)
-        Form.Timer1.Interval = 20
-        Dim Until = Date.Now.AddSeconds(5)
-        While Shown.Count < 5 And Date.Now < Until
-            Application.DoEvents()
-            If Shown.Count = 0 OrElse Shown(Shown.Count - 1) <> Form.TextBox1.Text Then Shown.Add(Form.TextBox1.Text)
-        End While
+        For Tick = 1 To 4
+            Dim Before = Form.TextBox1.Text
+            Form.Timer1.Start()
+            Dim Until = Date.Now.AddSeconds(2)
+            While Form.TextBox1.Text = Before And Date.Now < Until
+                Application.DoEvents()
+            End While
+            Shown.Add(Form.TextBox1.Text)
+        Next
+        Form.Timer1.AutoReset = True
         Form.Timer1.Interval = 5000
-        Shown.RemoveAt(0)
+        Form.Timer1.Start()
         Assert.Equal(New List(Of String)({CSLE.Common.HighLight_Hint, CSLE.Common.Red_HighLight_Hint, CSLE.Common.Yellow_Highlight_Hint, CSLE.Common.Doubble_Click_Hint}), Shown)
     End Sub
 
