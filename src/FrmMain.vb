@@ -189,6 +189,13 @@ Partial Public Class FrmMain
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The product version is appended to the designer caption on every start.
         Me.Text = Me.Text & Application.ProductVersion.ToString
+        Load_Settings()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the inputs from the settings at start, and again when Reset Form has reset them.
+    ''' </summary>
+    Private Sub Load_Settings()
         ServiceLifeSelector.Text = My.Settings.DesignLife
         Mannings12.Checked = My.Settings.Mannings12
         Mannings20.Checked = My.Settings.Mannings20
@@ -308,6 +315,33 @@ Partial Public Class FrmMain
             Case Yellow_Highlight_Hint : TextBox1.Text = Doubble_Click_Hint
             Case Else : TextBox1.Text = HighLight_Hint
         End Select
+    End Sub
+
+    Private Sub CementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CementToolStripMenuItem.Click
+        Using Dialog As New FrmConcrete
+            Dialog.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub JobInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobInformationToolStripMenuItem.Click
+        Using Dialog As New FrmJobInformation
+            Dialog.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub ResetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripMenuItem.Click
+        If MsgBox("Every input goes back to its default and the results are cleared." & vbNewLine & vbNewLine & _
+                  "Do you want to reset the form", MsgBoxStyle.OkCancel, "Reset Form") = MsgBoxResult.Ok Then Reset_Form()
+    End Sub
+
+    ''' <summary>
+    ''' Puts the inputs back to their defaults, empties the results list and withdraws printing.
+    ''' </summary>
+    Friend Sub Reset_Form()
+        My.Settings.Reset()
+        Load_Settings()
+        ListView1.Items.Clear()
+        hasChanged = True
     End Sub
 
     Private Sub pH_Scroll_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles pH_Scroll.Scroll
