@@ -70,10 +70,11 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Gives a report the saved page settings with the margins that Print Preview sets.
+    ''' Gives a report, printed or previewed, the saved page settings with its margins forced.
     ''' </summary>
     Friend Sub Set_Page(ByVal Document As PrintDocument)
         Document.DefaultPageSettings = My.Settings.Page
+        ' Margin values are in hundredths of an inch, so 100 is a one-inch left margin.
         Document.DefaultPageSettings.Margins.Top = 50
         Document.DefaultPageSettings.Margins.Bottom = 50
         Document.DefaultPageSettings.Margins.Left = 100
