@@ -65,7 +65,23 @@ Partial Public Class FrmMain
         Set_Page(Document)
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             Document.PrinterSettings = PrintDialog1.PrinterSettings
+            ' Mono's printer drawing puts text away from the lines and boxes, while its preview
+            ' draws the page right: the pages are drawn as Print Preview draws them, then printed
+            ' as images. Its own controller also keeps a previous preview's from taking the job.
+            Dim Preview As New PreviewPrintController
+            Document.PrintController = Preview
             Document.Print()
+            Dim Pages() As PreviewPageInfo = Preview.GetPreviewPageInfo()
+            Dim Page As Integer = 0
+            Dim Printer As New PrintDocument
+            Printer.PrinterSettings = PrintDialog1.PrinterSettings
+            Printer.DefaultPageSettings = Document.DefaultPageSettings
+            AddHandler Printer.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
+                                              e.Graphics.DrawImage(Pages(Page).Image, e.PageBounds)
+                                              Page += 1
+                                              e.HasMorePages = Page < Pages.Length
+                                          End Sub
+            Printer.Print()
         End If
     End Sub
 
