@@ -832,7 +832,7 @@ Partial Public Class Cover
                                     Sendback.Passed_Cover = False
                                 End If
                             Case 60
-                                If FrmMain.txtCover_Min.Text >= 12 Then
+                                If Calculate_Cover(FrmMain.Select_Cover_Type.Text, "Flex", FrmMain.CoverThickness.Text, FrmMain.PavementThickness.Text, Sendback) >= 12 Then
                                     Sendback.Cover_Min = 12
                                     Sendback.Passed_Cover = True
                                 Else
@@ -851,7 +851,7 @@ Partial Public Class Cover
                                     Sendback.Passed_Cover = False
                                 End If
                             Case 60
-                                If FrmMain.txtCover_Min.Text >= 30 Then
+                                If Calculate_Cover(FrmMain.Select_Cover_Type.Text, "Flex", FrmMain.CoverThickness.Text, FrmMain.PavementThickness.Text, Sendback) >= 30 Then
                                     Sendback.Cover_Min = 30
                                     Sendback.Passed_Cover = True
                                 Else

@@ -35,8 +35,7 @@ Public Class Non_Reinforced_Concrete
                     Results.ServiceLife = 360
                 End If
 
-                ' Sizes up to 36 that are absent from this chain, such as 20, pass with GageInches
-                ' 0.
+                ' Sizes up to 36 that are absent from this chain, such as 20, are unavailable.
                 If Results.Structural_Dimension = 12 Then
                     Results.GageInches = 2.0
                 ElseIf Results.Structural_Dimension = 15 Then
@@ -79,6 +78,11 @@ Public Class Non_Reinforced_Concrete
                     Results.GageInches = 11.0
                 Else
                     Results.GageInches = 0.0
+                    Results.Passed_Environmental = False
+                    Results.Passed_Structural = False
+                    Results.Pipe_Result = "UNAVAILABLE in this size"
+                    Results.MessageBoxText = Results.Structural_Type & " " & Results.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
+                    Return Results
                 End If
 
                 If FrmMain.StructuralCheck.Checked = True Then

@@ -86,7 +86,7 @@ Public Class Steel_Reinforced_Concrete
 					Results.Environmental_SpecialNote = Common.Steel_Reinforced_Concrete
 				End If
 
-				' Diameters missing from these tables still pass, with GageInches 0.
+				' Diameters missing from these tables are unavailable.
 				If Results.Pipe_Shape = "Round" Then
 					Select Case Results.Structural_Dimension
 						Case 12
@@ -131,6 +131,11 @@ Public Class Steel_Reinforced_Concrete
 							Results.GageInches = 11.0
 						Case Else
 							Results.GageInches = 0.0
+							Results.Passed_Environmental = False
+							Results.Passed_Structural = False
+							Results.Pipe_Result = "UNAVAILABLE in this size"
+							Results.MessageBoxText = Results.Structural_Type & " " & Results.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
+							Return Results
 					End Select
 
 				Else 'pipe is elliptical
@@ -193,6 +198,11 @@ Public Class Steel_Reinforced_Concrete
 							Results.Structural_Dimension = 97
 						Case Else
 							Results.GageInches = 0.0
+							Results.Passed_Environmental = False
+							Results.Passed_Structural = False
+							Results.Pipe_Result = "UNAVAILABLE in this size"
+							Results.MessageBoxText = Results.Structural_Type & " " & Results.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
+							Return Results
 					End Select
 				End If
 

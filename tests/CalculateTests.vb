@@ -19,4 +19,17 @@ Public Class CalculateTests
         Assert.Equal(17, Form.ListView1.Items.Count)
     End Sub
 
+    <Fact>
+    Public Sub Calculate_MarksConcreteUnavailableInASizeMissingFromItsWallTable()
+        Dim Form = MainForm()
+        Form.ServiceLifeSelector.Text = "25"
+        Form.txt_Diameter.Text = "21"
+        Form.OK.PerformClick()
+        For Each Type In {"(NRCP)", "(RCP)"}
+            Dim Item = Row(Form, Type)
+            Assert.EndsWith("UNAVAILABLE in this size", Item.Text)
+            Assert.Equal("Fail", Item.Group.Name)
+        Next
+    End Sub
+
 End Class

@@ -24,4 +24,26 @@ Public Class CoverTests
         Assert.True(Plastic.Passed_Cover)
     End Sub
 
+    <Fact>
+    Public Sub Check_Min_TestsPlastic60InchPipeAgainstTheComputedCover()
+        Dim Form = MainForm()
+        Form.txt_Diameter.Text = "60"
+        Form.Select_Cover_Type.Text = "Unpaved"
+        Dim Pipe As New CSLE.Environmental_Results With {.Structural_Type = "HDPE", .Structural_Dimension = 60}
+
+        ' 50 in. to the invert of a 60 in. pipe leaves no cover over it.
+        Form.CoverThickness.Text = "50"
+        CSLE.Cover.Check_Min(Pipe)
+        Assert.False(Pipe.Passed_Cover)
+
+        Form.CoverThickness.Text = "72"
+        CSLE.Cover.Check_Min(Pipe)
+        Assert.True(Pipe.Passed_Cover)
+
+        ' Under pavement 30 in. are needed; 72 in. leaves 12.
+        Form.Select_Cover_Type.Text = "Flexible Pavement"
+        CSLE.Cover.Check_Min(Pipe)
+        Assert.False(Pipe.Passed_Cover)
+    End Sub
+
 End Class
