@@ -212,12 +212,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub OK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK.Click
-        ' hasChanged is cleared only after the run, so any edit made after this click marks the
-        ' results as stale again.
+        ' Start clears hasChanged only after a completed run, so a cancelled run keeps the
+        ' results marked stale, and any edit made after this click marks them stale again.
         Start()
         txt_pH.Focus()
         txt_pH.SelectAll()
-        hasChanged = False
     End Sub
 
     ''' <summary>
@@ -243,6 +242,8 @@ Partial Public Class FrmMain
                               "Do you want to continue with the entered values", MsgBoxStyle.OkCancel, "Suspect Values") = MsgBoxResult.Cancel Then Exit Sub
                 End If
         End Select
+        ' Suspect values may be used, but text that is not a number cannot be calculated.
+        If Not (IsNumeric(ServiceLifeSelector.Text) And IsNumeric(txt_pH.Text) And IsNumeric(txt_Resistivity.Text) And IsNumeric(txt_Chlorides.Text) And IsNumeric(txt_Sulfates.Text) And IsNumeric(txt_Diameter.Text)) Then MsgBox("Every value must be a number.", MsgBoxStyle.Exclamation) : Exit Sub
 
         If Mannings12.Checked = False Then
             ' ReDim gives indices 0 to 16, which is 17 slots. Each gets a fresh object, so a slot
@@ -322,6 +323,7 @@ Partial Public Class FrmMain
         AnalysisGage = 8
 
         Update_List()
+        hasChanged = False
         Exit Sub
     End Sub
 

@@ -184,8 +184,8 @@ Partial Public Class FrmMain
     Private Sub MtTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MtTextBox.KeyPress
 
         'Make sure the user hit enter
-        'And that the textbox is not empty
-        If (e.KeyChar = Microsoft.VisualBasic.ChrW(13) And MtTextBox.Text <> "") Then
+        'And that the textbox holds a number
+        If (e.KeyChar = Microsoft.VisualBasic.ChrW(13) And IsNumeric(MtTextBox.Text)) Then
 
             'Calculate the TM.
             CalculateData()

@@ -58,8 +58,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub JbscCalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JbscCalc.Click
-        ' Whitespace-only text counts as entered here.
-        If MtTextBox.Text <> "" Then
+        If IsNumeric(MtTextBox.Text) Then
             CalculateData()
         End If
     End Sub

@@ -39,6 +39,13 @@ Public Class MainWindowTests
         Form.PrintDocument1.PrintController = Preview
         Form.PrintDocument1.Print()
         Assert.Single(Preview.GetPreviewPageInfo())
+
+        ' The report prints the diameter box as it stands, even when it was cleared.
+        Form.txt_Diameter.Text = ""
+        Preview = New PreviewPrintController
+        Form.PrintDocument1.PrintController = Preview
+        Form.PrintDocument1.Print()
+        Assert.Single(Preview.GetPreviewPageInfo())
         CSLE.My.Settings.Page = New PageSettings
     End Sub
 
@@ -95,6 +102,19 @@ Public Class MainWindowTests
         Form.SlTextBox.Text = "40"
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.SlTextBox, {New KeyPressEventArgs(ChrW(13))})
         Assert.Equal(Format(0.168 / (CSLE.Galvanized_Steel.Calculate_ServiceLife(8) - 10) * 40, "n2"), Form.CmtTextBox.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CasingThickness_TextThatIsNotANumberLeavesTheLifeAsItWas()
+        Dim Form = MainForm()
+        Form.OK.PerformClick()
+        Form.SteelCasingPipeToolStripMenuItem.PerformClick()
+        Dim Life = Form.EslTextBox.Text
+        Form.MtTextBox.Text = "abc"
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.MtTextBox, {New KeyPressEventArgs(ChrW(13))})
+        Form.JbscCalc.PerformClick()
+        Assert.Equal(Life, Form.EslTextBox.Text)
+        Form.Button4.PerformClick()
     End Sub
 
 End Class
