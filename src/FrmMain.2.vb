@@ -91,11 +91,11 @@ Partial Public Class FrmMain
 
     Private Sub txt_Diameter_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Diameter.TextChanged
         If IsNumeric(txt_Diameter.Text) Then
-            ' The whole-number range test runs first. The cases below then reject anything that is
+            ' The range test runs first. The cases below then reject anything that is
             ' not a standard size: 12, 15, 18, 21, 24, then every 6 up to 120. For example, 13
             ' lands in 12.0001 To 14.9999 and goes red, while 36 falls through to Case Else and
             ' goes green.
-            If CInt(txt_Diameter.Text) >= 12 And CInt(txt_Diameter.Text) <= 120 Then
+            If CSng(txt_Diameter.Text) >= 12 And CSng(txt_Diameter.Text) <= 120 Then
                 ' This fires on every keystroke, so a partial entry that lands in a gap can show
                 ' the message while the user is still typing. Typing "13" on the way to another
                 ' number is one such case.
@@ -481,7 +481,7 @@ Partial Public Class FrmMain
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
                 .AppendText(Chr(9) + Chr(9) + Chr(9) + findD + Chr(13) + Chr(10))
-                .Select(.Find(findD), Len(findD))
+                .Select(.Find(findD, RichTextBoxFinds.Reverse), Len(findD))
                 .SelectionFont = Font1
             End If
             If Not (Sendback(ListView1.SelectedItems(0).Index).Structural_Dimension = Nothing) Then
@@ -491,7 +491,7 @@ Partial Public Class FrmMain
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
                 .AppendText(Chr(9) + Chr(9) + findD + Chr(13) + Chr(10))
-                .Select(.Find(findD), Len(findD))
+                .Select(.Find(findD, RichTextBoxFinds.Reverse), Len(findD))
                 .SelectionFont = Font1
             End If
             ' A service life of 0 compares equal to Nothing, so it is left out here too.
@@ -502,7 +502,7 @@ Partial Public Class FrmMain
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
                 .AppendText(Chr(9) + findD + Chr(13) + Chr(10))
-                .Select(.Find(findD), Len(findD))
+                .Select(.Find(findD, RichTextBoxFinds.Reverse), Len(findD))
                 .SelectionFont = Font1
             End If
             If Not Sendback(ListView1.SelectedItems(0).Index).Environmental_SpecialNote = Nothing Then
@@ -539,12 +539,12 @@ Partial Public Class FrmMain
                     ' The sacks and water ratio are read from the current settings when the item
                     ' is opened.
                     .AppendText("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete" & Chr(13) & Chr(10))
-                    .Select(.Find("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"), Len("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a water ratio of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"))
+                    .Select(.Find("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"), Len("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"))
                     .SelectionFont = Font1
 
                 Else
                     .AppendText("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete" & Chr(13) & Chr(10))
-                    .Select(.Find("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"), Len("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a water ratio of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"))
+                    .Select(.Find("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"), Len("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"))
                     .SelectionFont = Font1
                 End If
             End If

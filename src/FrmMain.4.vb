@@ -274,7 +274,9 @@ Partial Public Class FrmMain
         yHeader = yPos + 5
         ' Header rows start just below the last title line. Each row below advances yHeader only
         ' when its setting is non-empty, so blank fields leave no gaps.
-        e.Graphics.DrawImage(My.Resources.PELTELIN_Logo_color_new, leftMargin - 25, topMargin + 40, 120, 55)
+        Dim Logo As Image = My.Resources.PELTELIN_Logo_color_new
+        e.Graphics.DrawImage(Logo, leftMargin - 25, topMargin + 40, 120, 55)
+        Logo.Dispose()
 
         text = "Date"
         e.Graphics.DrawString(text, FontRegular, Brushes.Black, rightMargin - 175, yHeader)
@@ -512,7 +514,9 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(My.Application.Info.Description, FontTiny, Brushes.Black, _
                               New RectangleF(leftMargin, bottomMargin - 48, 700, 75), sfCentered)
 
-
+        FontDocumentTitle.Dispose() : FontInstructions.Dispose() : FontReportTitle.Dispose() : FontRegular.Dispose() : FontTiny.Dispose()
+        FontSubHeading.Dispose() : FontComment.Dispose() : FontItem.Dispose() : FontResult.Dispose()
+        sfCentered.Dispose() : sfHeader.Dispose() : sfTL.Dispose()
     End Sub
 
 
@@ -624,9 +628,12 @@ Partial Public Class FrmMain
 
         ' The sketch is drawn on a fixed 170x145 canvas and then scaled to wide*size by hi*size.
         ' With the call below, 46*5.5 = 253 and 34*5.5 = 187 pixels.
+        G.Dispose()
         B1 = New Bitmap(CInt(wide * size), CInt(hi * size))
         G = Graphics.FromImage(B1)
         G.DrawImage(B, 0, 0, B1.Width + 1, B1.Height + 1)
+        G.Dispose() : B.Dispose() : Pen1.Dispose()
+        Font.Dispose() : Font1.Dispose() : Font2.Dispose() : Font3.Dispose()
         Return B1
 
     End Function
@@ -653,6 +660,7 @@ Partial Public Class FrmMain
         hasChanged = True
 
         ' The picture is rebuilt on every selection so it follows the chosen cover type.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = CoverPicture(5.5, Select_Cover_Type.Text, Color.LightSkyBlue, 46, 34)
 
         Select Case Select_Cover_Type.Text

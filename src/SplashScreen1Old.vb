@@ -50,6 +50,11 @@ Public NotInheritable Class SplashScreen1Old
         T1.Dispose()
         Me.Close()
     End Sub
+
+    ' The picture covers the form, so its clicks end the splash too.
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        OnClick(e)
+    End Sub
 #End Region
 
 End Class
