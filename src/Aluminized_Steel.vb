@@ -48,19 +48,19 @@ Public Class Aluminized_Steel
                     ' When no gauge meets the service life, the message names the profile that
                     ' cannot be used. The text depends on the mode and the pitch.
                     If Not Mannings Then
-                        Select Case frmMain.Pitch
+                        Select Case FrmMain.Pitch
                             Case Common.Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                                 _Aluminized_Steel.Pipe_Result = " 2-2/3 x 1/2 in. CANNOT be used"
                                 ' The doubled quotes produce one inch mark, so the text ends like:
                                 ' Diameter = 36".
-                                _Aluminized_Steel.MessageBoxText = _Aluminized_Steel.Structural_Type & " " & _Aluminized_Steel.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                _Aluminized_Steel.MessageBoxText = _Aluminized_Steel.Structural_Type & " " & _Aluminized_Steel.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                             Case Corrugation_Pitch.Three_By_One
                                 _Aluminized_Steel.Pipe_Result = " 3 x 1 in. CANNOT be used"
-                                _Aluminized_Steel.MessageBoxText = _Aluminized_Steel.Structural_Type & " " & _Aluminized_Steel.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                _Aluminized_Steel.MessageBoxText = _Aluminized_Steel.Structural_Type & " " & _Aluminized_Steel.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                         End Select
                     Else
                         _Aluminized_Steel.Pipe_Result = "SRASP CANNOT be used"
-                        _Aluminized_Steel.MessageBoxText = _Aluminized_Steel.Structural_Type & " - " & _Aluminized_Steel.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                        _Aluminized_Steel.MessageBoxText = _Aluminized_Steel.Structural_Type & " - " & _Aluminized_Steel.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                     End If
 
                     _Aluminized_Steel.ServiceLife = Life
@@ -72,7 +72,7 @@ Public Class Aluminized_Steel
             _Aluminized_Steel.PipeThickness = Thickness(_Aluminized_Steel.Gage)
 
             ' Both sides are whole years; Life was already truncated by Calculate_ServiceLife.
-            If Life >= CInt(frmMain.ServiceLifeSelector.Text) Then
+            If Life >= CInt(FrmMain.ServiceLifeSelector.Text) Then
                 _Aluminized_Steel.Passed_Environmental = True
 
                 _Aluminized_Steel.ServiceLife = Life
@@ -83,10 +83,10 @@ Public Class Aluminized_Steel
 
                 ' Cover checks run only when the structural check is ticked. Check_Max runs only
                 ' after Check_Min has passed.
-                If frmMain.StructuralCheck.Checked Then
-                    COVER.Check_Min(_Aluminized_Steel)
+                If FrmMain.StructuralCheck.Checked Then
+                    Cover.Check_Min(_Aluminized_Steel)
                     If _Aluminized_Steel.Passed_Cover Then
-                        COVER.Check_Max(_Aluminized_Steel)
+                        Cover.Check_Max(_Aluminized_Steel)
                     End If
                 End If
 
@@ -131,7 +131,7 @@ Public Class Aluminized_Steel
         Dim pH As Double = 0
 
         ' The text is converted implicitly to Double, and non-numeric text throws here.
-        pH = frmMain.txt_pH.Text
+        pH = FrmMain.txt_pH.Text
 
         ' Below pH 5 and above 9, the multiplier is 0, so every gauge lasts 0 years.
         ' Gage_Calculations then reaches its failure branch unless the required life is 0.
@@ -142,18 +142,18 @@ Public Class Aluminized_Steel
             ' 419.6 at pH 5 to 55.7 at pH 7, so it stays positive and its log is defined across
             ' this range.
             pH_Multi = 50 * _
-            (Math.Log(CInt(frmMain.txt_Resistivity.Text)) / Math.Log(10) - Math.Log(2160 - 2490 * (Math.Log(frmMain.txt_pH.Text) / Math.Log(10))) / Math.Log(10))
+            (Math.Log(CInt(FrmMain.txt_Resistivity.Text)) / Math.Log(10) - Math.Log(2160 - 2490 * (Math.Log(FrmMain.txt_pH.Text) / Math.Log(10))) / Math.Log(10))
         ElseIf pH >= 7 And pH <= 8.5 Then
             ' 1.7459 is the first branch's subtracted term at pH 7: 2160 − 2490 × log10(7) ≈ 55.7,
             ' and log10(55.7) ≈ 1.7459. So the first two branches meet at pH 7.
             pH_Multi = 50 * _
-            (Math.Log(CInt(frmMain.txt_Resistivity.Text)) / Math.Log(10) - 1.7459)
+            (Math.Log(CInt(FrmMain.txt_Resistivity.Text)) / Math.Log(10) - 1.7459)
         ElseIf pH > 8.5 And pH <= 9 Then
             ' The argument 7 − 4 × (pH − 8.5) runs from 7 at pH 8.5, where this band meets the
             ' middle one, down to 5.0 at pH 9. That keeps the log term between about 55.7 and
             ' 419.6, always positive.
             pH_Multi = 50 * _
-            (Math.Log10(CInt(frmMain.txt_Resistivity.Text)) - Math.Log10((2160 - (2490 * Math.Log10((7 - 4 * ((CDbl(frmMain.txt_pH.Text)) - 8.5)))))))
+            (Math.Log10(CInt(FrmMain.txt_Resistivity.Text)) - Math.Log10((2160 - (2490 * Math.Log10((7 - 4 * ((CDbl(FrmMain.txt_pH.Text)) - 8.5)))))))
         ElseIf pH > 9 Then
             pH_Multi = 0
         End If
@@ -211,7 +211,7 @@ Public Class Aluminized_Steel
                         Sendback.Pipe_Result = Nothing
                         ' CInt rounds fractional text to the nearest whole number, halves to even,
                         ' so "30.5" matches 30. Structural_Dimension still stores the raw text.
-                        Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                        Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                         Select Case Diameter
                             Case 12 To 42
                                 Sendback.Gage = Gage
@@ -219,11 +219,11 @@ Public Class Aluminized_Steel
                                 ' heavier than the one the environmental search chose. With a
                                 ' positive multiplier, a heavier gauge only raises the life.
                                 Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                 Sendback.Passed_Structural = True
                             Case 48 To 108
                                 Sendback.Pipe_Result = "NOT SUITABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             Case Else
@@ -231,17 +231,17 @@ Public Class Aluminized_Steel
                                 ' 14, so a later gauge can pass and overwrite it.
                                 Sendback.Gage = Nothing
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                         End Select
                     Case 14
                         Sendback.Pipe_Result = Nothing
-                        Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                        Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                         Select Case Diameter
                             Case 12, 15
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             ' Only these listed sizes pass at 14 gauge; an unlisted size such as
@@ -249,66 +249,66 @@ Public Class Aluminized_Steel
                             Case 18, 21, 24, 30, 36, 42, 48, 54, 60, 66
                                 Sendback.Gage = Gage
                                 Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                 Sendback.Passed_Structural = True
                             Case 72 To 108
                                 Sendback.Pipe_Result = "NOT SUITABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             Case Else
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                         End Select
                     Case 12
                         Sendback.Pipe_Result = Nothing
-                        Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                        Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                         Select Case Diameter
                             Case 12 To 18
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             Case 21 To 84
                                 Sendback.Gage = Gage
                                 Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                 Sendback.Passed_Structural = True
                             Case 90 To 108
                                 Sendback.Pipe_Result = "NOT SUITABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             Case Else
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                         End Select
                     Case 10
                         Sendback.Pipe_Result = Nothing
-                        Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                        Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                         Select Case Diameter
                             Case 12 To 21
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             Case 24 To 90
                                 Sendback.Gage = Gage
                                 Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                 Sendback.Passed_Structural = True
                             Case 96 To 108
                                 Sendback.Pipe_Result = "NOT SUITABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             Case Else
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                         End Select
@@ -316,22 +316,22 @@ Public Class Aluminized_Steel
                     ' accepted by gauge 10 or lighter ends unavailable.
                     Case 8
                         Sendback.Pipe_Result = Nothing
-                        Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                        Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                         Select Case Diameter
                             Case 12 To 108
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                             Case Else
                                 Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                         End Select
                     Case Else
                         Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                         Sendback.ServiceLife = Nothing
                         Sendback.Passed_Structural = False
                         Exit While
@@ -347,62 +347,62 @@ Public Class Aluminized_Steel
             Sendback.Structural_Type = "CASP"
             Dim Gage As Integer = Sendback.Gage
 
-            Select Case frmMain.Pitch
+            Select Case FrmMain.Pitch
                 Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                     While Not Sendback.Passed_Structural
                         Select Case Gage
                             Case 14, 16
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 12 To 54
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     Case 54, 60, 66, 72, 78, 84
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case Else
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. UNAVAILABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case 12
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 12 To 15
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. UNAVAILABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case 18 To 66
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     Case 72, 78, 84
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case Else
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case 10
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 12 To 30
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     ' Only these sizes in 6 in. steps pass at 10 gauge; others
@@ -410,44 +410,44 @@ Public Class Aluminized_Steel
                                     Case 36, 42, 48, 54, 60, 66, 72
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     Case 78, 84
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case Else
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case 8
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 12 To 42
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case 48, 54, 60, 66, 72, 78, 84
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                         ' This warning is set only for 8 gauge in these sizes.
                                         Sendback.Structural_Warning = Common.Steel_Asterisk
                                     Case Else
                                         Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case Else
                                 Sendback.Pipe_Result = "2-2/3 x 1/2 in. NOT SUITABLE"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                                 Exit While
@@ -461,99 +461,99 @@ Public Class Aluminized_Steel
                         Select Case Gage
                             Case 16
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 36 To 90
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     Case 96 To 132
                                         Sendback.Pipe_Result = "3 x 1 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case Else
                                         Sendback.Pipe_Result = "3 x 1 in. UNAVAILABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case 14
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 36 To 102
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     ' At 14 gauge, sizes above 102 are reported not suitable, and
                                     ' sizes under 36 unavailable.
                                     Case Is > 102
                                         Sendback.Pipe_Result = "3 x 1 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case Else
                                         Sendback.Pipe_Result = "3 x 1 in. UNAVAILABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case 12
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 36 To 120
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     Case Is > 120
                                         Sendback.Pipe_Result = "3 x 1 in. NOT SUITABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                     Case Else
                                         Sendback.Pipe_Result = "3 x 1 in. UNAVAILABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case 10
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 48 To 132
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     Case Else
                                         Sendback.Pipe_Result = "3 x 1 in. UNAVAILABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case 8
                                 Sendback.Pipe_Result = Nothing
-                                Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                                Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                                 Select Case Diameter
                                     Case 66 To 132
                                         Sendback.Gage = Gage
                                         Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                                        Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                                        Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                                         Sendback.Passed_Structural = True
                                     Case Else
                                         Sendback.Pipe_Result = "3 x 1 in. UNAVAILABLE"
-                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                        Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                         Sendback.ServiceLife = Nothing
                                         Sendback.Passed_Structural = False
                                 End Select
                             Case Else
                                 Sendback.Pipe_Result = "3 x 1 in. UNAVAILABLE"
-                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                                Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                                 Sendback.ServiceLife = Nothing
                                 Sendback.Passed_Structural = False
                                 Exit While
@@ -566,7 +566,7 @@ Public Class Aluminized_Steel
                     Sendback.Gage = Nothing
                     Sendback.Passed_Structural = False
                     Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                    Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                    Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                     Sendback.Structural_Type = "CASP/SRASP"
             End Select
             Return Sendback
@@ -587,83 +587,83 @@ Public Class Aluminized_Steel
             Select Case Gage
                 Case 16
                     Sendback.Pipe_Result = Nothing
-                    Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                    Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                     Select Case Diameter
                         Case 15, 18, 21, 24, 30, 36
                             Sendback.Gage = Gage
                             Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                            Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                            Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                             Sendback.Passed_Structural = True
                         Case Else
                             Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                             Sendback.ServiceLife = Nothing
                             Sendback.Passed_Structural = False
                     End Select
                 Case 14
                     Sendback.Pipe_Result = Nothing
-                    Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                    Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                     Select Case Diameter
                         Case 42
                             Sendback.Gage = Gage
                             Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                            Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                            Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                             Sendback.Passed_Structural = True
                         Case Else
                             Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                             Sendback.ServiceLife = Nothing
                             Sendback.Passed_Structural = False
                     End Select
                 Case 12
                     Sendback.Pipe_Result = Nothing
-                    Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                    Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                     Select Case Diameter
                         Case 48, 54
                             Sendback.Gage = Gage
                             Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                            Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                            Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                             Sendback.Passed_Structural = True
                         Case Else
                             Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                             Sendback.ServiceLife = Nothing
                             Sendback.Passed_Structural = False
                     End Select
                 Case 10
                     Sendback.Pipe_Result = Nothing
-                    Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                    Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                     Select Case Diameter
                         Case 60
                             Sendback.Gage = Gage
                             Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                            Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                            Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                             Sendback.Passed_Structural = True
                         Case Else
                             Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                             Sendback.ServiceLife = Nothing
                             Sendback.Passed_Structural = False
                     End Select
                 Case 8
                     Sendback.Pipe_Result = Nothing
-                    Dim Diameter As Integer = CInt(frmMain.txt_Diameter.Text)
+                    Dim Diameter As Integer = CInt(FrmMain.txt_Diameter.Text)
                     Select Case Diameter
                         Case 66, 72
                             Sendback.Gage = Gage
                             Sendback.ServiceLife = Calculate_ServiceLife(Gage)
-                            Sendback.Structural_Dimension = frmMain.txt_Diameter.Text
+                            Sendback.Structural_Dimension = FrmMain.txt_Diameter.Text
                             Sendback.Passed_Structural = True
                             Sendback.Structural_Warning = Common.Steel_Asterisk
                         Case Else
                             Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                            Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                             Sendback.ServiceLife = Nothing
                             Sendback.Passed_Structural = False
                     End Select
                 Case Else
                     Sendback.Pipe_Result = "UNAVAILABLE in this size"
-                    Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & frmMain.txt_Diameter.Text & """."
+                    Sendback.MessageBoxText = Sendback.Structural_Type & " " & Sendback.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                     Sendback.ServiceLife = Nothing
                     Sendback.Passed_Structural = False
                     Exit While

@@ -224,7 +224,7 @@ Partial Public Class FrmMain
     ''' decides the count: 11 entries when ticked, 17 when not.
     ''' </summary>
     Private Sub Start()
-        Dim indx As integer
+        Dim indx As Integer
         Dim x2 As Boolean = True
         Select Case StructuralCheck.Checked
             Case False
