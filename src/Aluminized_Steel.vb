@@ -49,7 +49,7 @@ Public Class Aluminized_Steel
                     ' cannot be used. The text depends on the mode and the pitch.
                     If Not Mannings Then
                         Select Case FrmMain.Pitch
-                            Case Common.Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
+                            Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                                 _Aluminized_Steel.Pipe_Result = " 2-2/3 x 1/2 in. CANNOT be used"
                                 ' The doubled quotes produce one inch mark, so the text ends like:
                                 ' Diameter = 36".

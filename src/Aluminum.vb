@@ -58,10 +58,10 @@ Public Class Aluminum
                         ' going by the messages. Any other value leaves Pipe_Result and
                         ' MessageBoxText unset on this path.
                         Select Case FrmMain.Pitch
-                            Case 0
+                            Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                                 results.Pipe_Result = " 2-2/3 x 1/2 in. CANNOT be used"
                                 results.MessageBoxText = results.Structural_Type & " " & results.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
-                            Case 1
+                            Case Corrugation_Pitch.Three_By_One
                                 results.Pipe_Result = " 3 x 1 in. CANNOT be used"
                                 results.MessageBoxText = results.Structural_Type & " " & results.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                         End Select
@@ -405,7 +405,7 @@ Public Class Aluminum
                 ' Pitch 0 sizes the 2-2/3 x 1/2 in. profile and 1 sizes the 3 x 1 in. profile. Any
                 ' other value drops to the unavailable block after this Select.
                 Select Case FrmMain.Pitch
-                    Case 0
+                    Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                         Dim i As Integer = CInt(Sendback.Gage)
                         Do Until Sendback.Passed_Structural
                             Select Case i
@@ -535,7 +535,7 @@ Public Class Aluminum
                         Loop
                         Return Sendback
 
-                    Case 1
+                    Case Corrugation_Pitch.Three_By_One
 
 #Region "3 x 1"
                         Dim i As Integer = CInt(Sendback.Gage)

@@ -127,7 +127,7 @@ Partial Public Class Cover
                 ' NCSPA Corrugated Steel Pipe Design Manual, height of cover limits for HS-20 live
                 ' load, 2-2/3 x 1/2 in. corrugations: each gage's maximum fill in feet is this
                 ' constant over the diameter in inches (16 ga at 12 in. is 199 ft).
-                If FrmMain.Pitch <> 0 Then Return Sendback
+                If FrmMain.Pitch <> Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five Then Return Sendback
                 Select Case Sendback.Gage
                     Case 16 : Feet_Times_Diameter = 2388
                     Case 14 : Feet_Times_Diameter = 2976

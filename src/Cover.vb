@@ -47,7 +47,7 @@ Partial Public Class Cover
 
                 'complicated based on Pitch and PVC corrugation
 
-                If FrmMain.Pitch = 0 Then
+                If FrmMain.Pitch = Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five Then
 
                     ' 2-2/3 x 1/2 corrugations.
                     Select Case Sendback.Gage
@@ -141,7 +141,7 @@ Partial Public Class Cover
                             Sendback.Passed_Cover = False
                     End Select
 
-                ElseIf FrmMain.Pitch = 1 Then
+                ElseIf FrmMain.Pitch = Corrugation_Pitch.Three_By_One Then
 
                     ' 3 x 1 inch corrugations
                     Select Case Sendback.Gage
@@ -381,7 +381,7 @@ Partial Public Class Cover
                 Select Case FrmMain.Pitch
                     ' With Pitch 0, any gage with a diameter from 15 to 84 needs 12 inches, and
                     ' Pipe_Result records the 2-2/3 x 1/2 profile.
-                    Case 0
+                    Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                         'helical corrugations
                         Select Case CInt(FrmMain.txt_Diameter.Text)
                             Case 15 To 84
@@ -395,7 +395,7 @@ Partial Public Class Cover
                             Case Else
                                 Sendback.Passed_Cover = False
                         End Select
-                    Case 1
+                    Case Corrugation_Pitch.Three_By_One
                         ' For Pitch 1 the requirement rises with diameter. 102 needs 13, 108 needs
                         ' 14 and 114 to 120 need 15, and for gages 10 and 8 only, 132 needs 17.
                         ' Gage 10 at 126 inches matches no row and fails however deep the cover

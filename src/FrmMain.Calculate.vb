@@ -288,12 +288,12 @@ Partial Public Class FrmMain
         If Mannings12.Checked = False Then
             ' Calls made with Pitch 0 fill the odd slots 11, 13 and 15. Calls made with Pitch 1
             ' fill the even slots 12, 14 and 16. Pitch is left at 1 afterwards.
-            Pitch = 0
+            Pitch = Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
             Sendback(11) = Galvanized_Steel.Gage_Calculations(False)
             Sendback(13) = Aluminized_Steel.Gage_Calculations(False)
             Sendback(15) = Aluminum.Gage_Calculations(False)
 
-            Pitch = 1
+            Pitch = Corrugation_Pitch.Three_By_One
             Sendback(12) = Galvanized_Steel.Gage_Calculations(False)
             Sendback(14) = Aluminized_Steel.Gage_Calculations(False)
             Sendback(16) = Aluminum.Gage_Calculations(False)

@@ -43,12 +43,12 @@ Public Class Galvanized_Steel
                     If Mannings = False Then
                         ' Pitch 0 is the 2-2/3 x 1/2 in. corrugation and Pitch 1 is the 3 x 1 in.
                         Select Case FrmMain.Pitch
-                            Case 0
+                            Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                                 Return_Value.Pipe_Result = " 2-2/3 x 1/2 in. CANNOT be used"
                                 ' The doubled quote puts an inch mark after the diameter, as in
                                 ' Diameter = 36".
                                 Return_Value.MessageBoxText = Return_Value.Structural_Type & " " & Return_Value.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
-                            Case 1
+                            Case Corrugation_Pitch.Three_By_One
                                 Return_Value.Pipe_Result = " 3 x 1 in. CANNOT be used"
                                 Return_Value.MessageBoxText = Return_Value.Structural_Type & " " & Return_Value.Pipe_Result.ToLower & ". Diameter = " & FrmMain.txt_Diameter.Text & """."
                         End Select
@@ -185,7 +185,7 @@ Public Class Galvanized_Steel
             Sendback.Structural_Type = "CSP"
             Dim z As Integer = Sendback.Gage
             Select Case FrmMain.Pitch
-                Case 0
+                Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                     ' Each failing gauge writes its own message. If no gauge fits, Case Else
                     ' overwrites it with UNAVAILABLE, so a NOT SUITABLE text never reaches the
                     ' caller after a full failure.
@@ -322,7 +322,7 @@ Public Class Galvanized_Steel
                         z -= 2
                     Loop
                     Return Sendback
-                Case 1
+                Case Corrugation_Pitch.Three_By_One
                     Do While Not Sendback.Passed_Structural
                         With Sendback
                             Select Case z

@@ -3,7 +3,7 @@ Public Class CoverTests
     <Fact>
     Public Sub Check_Max_FailsCorrugatedSteelAboveItsMaximumFill()
         Dim Form = MainForm()
-        Form.Pitch = 0
+        Form.Pitch = CSLE.Common.Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
         Form.txt_Diameter.Text = "36"
         Form.Select_Cover_Type.Text = "Flexible Pavement"
         Form.PavementThickness.Text = "0"
