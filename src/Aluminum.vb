@@ -20,7 +20,7 @@ Public Class Aluminum
         Dim calculated_Value As Integer = 0
         ' Steps 1 to 5 map to gauges 16, 14, 12, 10, 8, thinnest first, so the first gauge whose
         ' service life meets the requirement is the lightest one.
-        Dim loopbreaker As Integer = 1
+        Dim Gage_Index As Integer = 1
 
         'Set The Lining Combobox Value
         results.Pipe_Type = "Aluminum"
@@ -32,7 +32,7 @@ Public Class Aluminum
         Do
             ' Each pass overwrites calculated_Value and results.Gage, so after a failure they hold
             ' the last gauge tried.
-            Select Case loopbreaker
+            Select Case Gage_Index
                 Case 1
                     calculated_Value = Calculate_ServiceLife(16)
                     results.Gage = 16
@@ -110,7 +110,7 @@ Public Class Aluminum
                 ' inspect Passed_Structural and Passed_Cover.
                 Return results
             Else
-                loopbreaker += 1
+                Gage_Index += 1
             End If
         Loop
     End Function

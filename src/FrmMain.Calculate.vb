@@ -30,7 +30,7 @@ Partial Public Class FrmMain
         hasChanged = True
     End Sub
 
-    Private Sub txt_Chlorides_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Chlorides.DoubleClick
+    Private Sub txt_Chlorides_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Chlorides.DoubleClick
         txt_Chlorides.SelectAll()
     End Sub
 
@@ -58,7 +58,7 @@ Partial Public Class FrmMain
         hasChanged = True
     End Sub
 
-    Private Sub txt_Sulfates_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Sulfates.DoubleClick
+    Private Sub txt_Sulfates_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Sulfates.DoubleClick
         txt_Sulfates.SelectAll()
     End Sub
 
@@ -85,7 +85,7 @@ Partial Public Class FrmMain
         hasChanged = True
     End Sub
 
-    Private Sub txt_Diameter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Diameter.DoubleClick
+    Private Sub txt_Diameter_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Diameter.DoubleClick
         txt_Diameter.SelectAll()
     End Sub
 
@@ -363,20 +363,20 @@ Partial Public Class FrmMain
 
         ListView1.Items.Clear()
         Dim listItem As ListViewItem
-        Dim listgrp As New ListViewGroup
-        Dim otherlist As New ListViewGroup
+        Dim passGroup As New ListViewGroup
+        Dim failGroup As New ListViewGroup
 
         ' Groups are rebuilt on every refresh. Items are tied to these new group objects below,
         ' not to groups from an earlier run.
         ListView1.Groups.Clear()            'adds pass / fail groups to the list in two calls
-        listgrp.Name = "Pass"
-        listgrp.Header = "Pass"
-        listgrp.HeaderAlignment = HorizontalAlignment.Left
-        otherlist.Name = "Fail"
-        otherlist.Header = "Fail"
-        otherlist.HeaderAlignment = HorizontalAlignment.Left
-        ListView1.Groups.Add(listgrp)
-        ListView1.Groups.Add(otherlist)
+        passGroup.Name = "Pass"
+        passGroup.Header = "Pass"
+        passGroup.HeaderAlignment = HorizontalAlignment.Left
+        failGroup.Name = "Fail"
+        failGroup.Header = "Fail"
+        failGroup.HeaderAlignment = HorizontalAlignment.Left
+        ListView1.Groups.Add(passGroup)
+        ListView1.Groups.Add(failGroup)
 
         ' Exactly one item is added per Sendback entry, in array order, with none skipped.
         ' Grouping changes only how items are displayed, not their Index.
@@ -394,9 +394,9 @@ Partial Public Class FrmMain
                     ' Plastic types at 100 years or more show "100+" instead of the number. For
                     ' example, HDPE at 120 shows "100+", while Aluminum at 120 shows "120".
                     If (Case_Result.Structural_Type = "HDPE" Or Case_Result.Structural_Type = "PVC" Or Case_Result.Structural_Type = "PP" Or Case_Result.Structural_Type = "SRPE") And Case_Result.ServiceLife >= 100 Then listItem.SubItems.Add("100+") Else listItem.SubItems.Add(Case_Result.ServiceLife.ToString)
-                    listItem.Group = listgrp
+                    listItem.Group = passGroup
                 Else
-                    listItem.Group = otherlist
+                    listItem.Group = failGroup
                 End If
                 If Case_Result.Environmental_SpecialNote <> "" Then
                     listItem.BackColor = Color.Yellow
@@ -427,9 +427,9 @@ Partial Public Class FrmMain
                     ' In a single-line If, the statements after Else form the Else part. So a
                     ' cover pass sets "Pass" and the Pass group, and a cover fail sets "Fail" and
                     ' the Fail group.
-                    If Case_Result.Passed_Cover Then listItem.SubItems.Add("Pass") : listItem.Group = listgrp Else listItem.SubItems.Add("Fail") : listItem.Group = otherlist
+                    If Case_Result.Passed_Cover Then listItem.SubItems.Add("Pass") : listItem.Group = passGroup Else listItem.SubItems.Add("Fail") : listItem.Group = failGroup
                 Else
-                    listItem.Group = otherlist
+                    listItem.Group = failGroup
                 End If
                 If Case_Result.Environmental_SpecialNote <> "" Then
                     listItem.BackColor = Color.Yellow

@@ -152,7 +152,7 @@ Partial Public Class FrmMain
             ' 0.1/40 = 0.0025 in/yr, so a 0.375 in casing gives 0.375/0.0025 = 150 years. VB "/"
             ' is floating-point division, so a service life of exactly 10 gives infinity (or NaN
             ' when the thickness is also 0) instead of raising an exception.
-            AnalysisResult = value / (returnGage(CInt(AnalysisGage)) / (AnalysisServiceLife - 10))
+            AnalysisResult = value / (returnGageThickness(CInt(AnalysisGage)) / (AnalysisServiceLife - 10))
         End Set
     End Property
 
@@ -435,7 +435,7 @@ Partial Public Class FrmMain
         'Gage 
         text = "Gage Thickness (inches)"
         e.Graphics.DrawString(text, FontResult, Brushes.Black, leftMargin + 50, yHeader)
-        e.Graphics.DrawString(CStr(returnGage(CInt(AnalysisGage))), FontResult, Brushes.Black, leftMargin + 350, yHeader)
+        e.Graphics.DrawString(CStr(returnGageThickness(CInt(AnalysisGage))), FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
         yHeader = yHeader + CSng(FontResult.Height) + 5
@@ -458,7 +458,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(text, FontResult, Brushes.Black, leftMargin + 50, yHeader)
         ' "n6" keeps six decimals because pitting rates are small fractions of an inch per year,
         ' and "n1" would round them to 0.0.
-        e.Graphics.DrawString(Format$((returnGage(CInt(AnalysisGage))) / (AnalysisServiceLife - 10), "n6"), FontResult, Brushes.Black, leftMargin + 350, yHeader)
+        e.Graphics.DrawString(Format$((returnGageThickness(CInt(AnalysisGage))) / (AnalysisServiceLife - 10), "n6"), FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
         yHeader = yHeader + CSng(FontResult.Height) + 25
@@ -486,7 +486,7 @@ Partial Public Class FrmMain
         'Pitting Rate 
         text = "Pitting Rate (inches/year)"
         e.Graphics.DrawString(text, FontResult, Brushes.Black, leftMargin + 50, yHeader)
-        e.Graphics.DrawString(Format$((returnGage(CInt(AnalysisGage))) / (AnalysisServiceLife - 10), "n6"), FontResult, Brushes.Black, leftMargin + 350, yHeader)
+        e.Graphics.DrawString(Format$((returnGageThickness(CInt(AnalysisGage))) / (AnalysisServiceLife - 10), "n6"), FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
         yHeader = yHeader + CSng(FontResult.Height) + 5
@@ -497,7 +497,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(text, FontResult, Brushes.Black, leftMargin + 50, yHeader)
         ' Same formula as the AnalysisCasing setter, computed again from the three inputs. Keep
         ' the two in step, or the printed life will differ from the screen.
-        e.Graphics.DrawString(Format$(AnalysisCasing / (((returnGage(CInt(AnalysisGage))) / (AnalysisServiceLife - 10))), "n1"), _
+        e.Graphics.DrawString(Format$(AnalysisCasing / (((returnGageThickness(CInt(AnalysisGage))) / (AnalysisServiceLife - 10))), "n1"), _
                                         FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
@@ -531,7 +531,7 @@ Partial Public Class FrmMain
             ' Pitting rate times the entered number of years gives the thickness lost in that
             ' time. For example, 0.0025 in/yr × 40 years = 0.1, shown as "0.10". Non-numeric input
             ' is ignored and leaves the previous value in place.
-            CmtTextBox.Text = Format$(((returnGage(CInt(AnalysisGage)) / (AnalysisServiceLife - 10)) * CSng(SlTextBox.Text)), "n2")
+            CmtTextBox.Text = Format$(((returnGageThickness(CInt(AnalysisGage)) / (AnalysisServiceLife - 10)) * CSng(SlTextBox.Text)), "n2")
         End If
     End Sub
 

@@ -186,7 +186,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The product version is appended to the designer caption on every start.
         Me.Text = Me.Text & Application.ProductVersion.ToString
         Load_Settings()
@@ -277,7 +277,7 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Reads a file that Save_Inputs wrote back into the controls that Form1_Load fills. A line
+    ''' Reads a file that Save_Inputs wrote back into the controls that FrmMain_Load fills. A line
     ''' with another name is passed over.
     ''' </summary>
     Friend Sub Open_Inputs(ByVal FileName As String)
@@ -447,14 +447,14 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub txt_pH_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_pH.TextChanged
-        Dim tempDouble As Single
+        Dim pH As Single
         ' IsNumeric is tested first so that the implicit conversion below is only attempted on
         ' text that can be read as a number.
         If IsNumeric(txt_pH.Text) Then
-            tempDouble = txt_pH.Text
+            pH = txt_pH.Text
             ' pH is accepted from 1 to 14 inclusive. The test is done on the Single value, so a
             ' decimal such as 7.5 passes.
-            If tempDouble >= 1 And tempDouble <= 14 Then
+            If pH >= 1 And pH <= 14 Then
                 txt_pH.BackColor = Color.LightGreen
                 Errors(0) = False
                 ' The text is converted to a whole number for the scroll bar, so a decimal pH
@@ -472,7 +472,7 @@ Partial Public Class FrmMain
         ' is enabled again.
         hasChanged = True
     End Sub
-    Private Sub txt_Resistivity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_Resistivity.DoubleClick
+    Private Sub txt_Resistivity_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_Resistivity.DoubleClick
         'Double click selects all text in textbox
         txt_Resistivity.SelectAll()
     End Sub

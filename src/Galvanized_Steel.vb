@@ -166,8 +166,8 @@ Public Class Galvanized_Steel
 
     End Function
     ''' <summary>
-    ''' Steps from the gauge that passed the environmental check toward heavier ones (z -= 2) until
-    ''' one accepts the diameter. The loop ends when a gauge fits or when z drops below 8, where
+    ''' Steps from the gauge that passed the environmental check toward heavier ones (Gage -= 2) until
+    ''' one accepts the diameter. The loop ends when a gauge fits or when Gage drops below 8, where
     ''' Case Else exits. It relies on Passed_Structural being False on entry; if it is already True,
     ''' no gauge is checked. A failing gauge sets ServiceLife to 0, and a fitting one recomputes it
     ''' for that gauge.
@@ -183,7 +183,7 @@ Public Class Galvanized_Steel
         If Mannings = False Then
             Sendback.Pipe_Type = "Galvanized Steel"
             Sendback.Structural_Type = "CSP"
-            Dim z As Integer = Sendback.Gage
+            Dim Gage As Integer = Sendback.Gage
             Select Case FrmMain.Pitch
                 Case Corrugation_Pitch.Two_Point_Sixty_Seven_By_Point_Five
                     ' Each failing gauge writes its own message. If no gauge fits, Case Else
@@ -191,15 +191,15 @@ Public Class Galvanized_Steel
                     ' caller after a full failure.
                     Do While Not Sendback.Passed_Structural
                         With Sendback
-                            Select Case z
+                            Select Case Gage
                                 Case 14, 16 'Gage
                                     .Pipe_Result = Nothing
                                     ' The implicit conversion to Integer rounds a fractional
                                     ' diameter and throws on text that is not a number.
                                     Dia_16 = FrmMain.txt_Diameter.Text
                                     If Dia_16 >= 12 And Dia_16 <= 54 Then
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
                                     Else
@@ -232,8 +232,8 @@ Public Class Galvanized_Steel
                                         .ServiceLife = 0
                                         .Passed_Structural = False
                                     ElseIf Dia_12 >= 18 And Dia_12 <= 66 Then
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
                                     Else
@@ -268,8 +268,8 @@ Public Class Galvanized_Steel
                                     Else
                                         Select Case Dia_10
                                             Case 36, 42, 48, 54, 60, 66, 72
-                                                .Gage = z
-                                                .ServiceLife = Calculate_ServiceLife(z)
+                                                .Gage = Gage
+                                                .ServiceLife = Calculate_ServiceLife(Gage)
                                                 .Structural_Dimension = FrmMain.txt_Diameter.Text
                                                 .Passed_Structural = True
                                             Case Else
@@ -297,8 +297,8 @@ Public Class Galvanized_Steel
                                     Else
                                         Select Case Dia_8
                                             Case 48, 54, 60, 66, 72, 78, 84
-                                                .Gage = z
-                                                .ServiceLife = Calculate_ServiceLife(z)
+                                                .Gage = Gage
+                                                .ServiceLife = Calculate_ServiceLife(Gage)
                                                 .Structural_Dimension = FrmMain.txt_Diameter.Text
                                                 .Passed_Structural = True
                                                 ' Only the 8-gauge 2-2/3 x 1/2 in. result carries
@@ -319,13 +319,13 @@ Public Class Galvanized_Steel
                                     Exit Do
                             End Select
                         End With
-                        z -= 2
+                        Gage -= 2
                     Loop
                     Return Sendback
                 Case Corrugation_Pitch.Three_By_One
                     Do While Not Sendback.Passed_Structural
                         With Sendback
-                            Select Case z
+                            Select Case Gage
                                 Case 16 'Gage
                                     .Pipe_Result = Nothing
                                     Large_Dia = FrmMain.txt_Diameter.Text
@@ -333,8 +333,8 @@ Public Class Galvanized_Steel
                                     ' takes 36 to 102, 12 takes 36 to 120, 10 takes 48 to 132 and
                                     ' 8 takes 66 to 132.
                                     If Large_Dia >= 36 And Large_Dia <= 90 Then
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
                                     ElseIf Large_Dia >= 96 And Large_Dia <= 132 Then
@@ -352,8 +352,8 @@ Public Class Galvanized_Steel
                                     .Pipe_Result = Nothing
                                     Large_Dia = FrmMain.txt_Diameter.Text
                                     If Large_Dia >= 36 And Large_Dia <= 102 Then
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
                                     ElseIf Large_Dia > 102 Then
@@ -371,8 +371,8 @@ Public Class Galvanized_Steel
                                     .Pipe_Result = Nothing
                                     Large_Dia = FrmMain.txt_Diameter.Text
                                     If Large_Dia >= 36 And Large_Dia <= 120 Then
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
                                     ElseIf Large_Dia > 120 Then
@@ -390,8 +390,8 @@ Public Class Galvanized_Steel
                                     .Pipe_Result = Nothing
                                     Large_Dia = FrmMain.txt_Diameter.Text
                                     If Large_Dia >= 48 And Large_Dia <= 132 Then
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
                                     Else
@@ -404,8 +404,8 @@ Public Class Galvanized_Steel
                                     .Pipe_Result = Nothing
                                     Large_Dia = FrmMain.txt_Diameter.Text
                                     If Large_Dia >= 66 And Large_Dia <= 132 Then
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
                                     Else
@@ -422,23 +422,23 @@ Public Class Galvanized_Steel
                                     Exit Do
                             End Select
                         End With
-                        z -= 2
+                        Gage -= 2
                     Loop
                     Return Sendback
             End Select
         Else
             Sendback.Pipe_Type = "Galvanized Steel - Spiral Rib"
             Sendback.Structural_Type = "SRSP"
-            Dim z As Integer = Sendback.Gage
+            Dim Gage As Integer = Sendback.Gage
             Do While Not Sendback.Passed_Structural
                 With Sendback
-                    Select Case z
+                    Select Case Gage
                         Case 16 'Gage
                             .Pipe_Result = Nothing
                             Rib_Dia = FrmMain.txt_Diameter.Text
                             If Rib_Dia >= 12 And Rib_Dia <= 42 Then
-                                .Gage = z
-                                .ServiceLife = Calculate_ServiceLife(z)
+                                .Gage = Gage
+                                .ServiceLife = Calculate_ServiceLife(Gage)
                                 .Structural_Dimension = FrmMain.txt_Diameter.Text
                                 .Passed_Structural = True
                             ElseIf Rib_Dia >= 48 And Rib_Dia <= 108 Then
@@ -468,8 +468,8 @@ Public Class Galvanized_Steel
                                 ' such as 27, fall to UNAVAILABLE.
                                 Select Case Rib_Dia14
                                     Case 18, 21, 24, 30, 36, 42, 48, 54, 60, 66
-                                        .Gage = z
-                                        .ServiceLife = Calculate_ServiceLife(z)
+                                        .Gage = Gage
+                                        .ServiceLife = Calculate_ServiceLife(Gage)
                                         .Structural_Dimension = FrmMain.txt_Diameter.Text
                                         .Passed_Structural = True
 
@@ -497,8 +497,8 @@ Public Class Galvanized_Steel
                                 .ServiceLife = 0
                                 .Passed_Structural = False
                             ElseIf Rib_Dia >= 21 And Rib_Dia <= 84 Then
-                                .Gage = z
-                                .ServiceLife = Calculate_ServiceLife(z)
+                                .Gage = Gage
+                                .ServiceLife = Calculate_ServiceLife(Gage)
                                 .Structural_Dimension = FrmMain.txt_Diameter.Text
                                 .Passed_Structural = True
                             ElseIf Rib_Dia >= 90 And Rib_Dia <= 108 Then
@@ -521,8 +521,8 @@ Public Class Galvanized_Steel
                                 .ServiceLife = 0
                                 .Passed_Structural = False
                             ElseIf Rib_Dia >= 24 And Rib_Dia <= 90 Then
-                                .Gage = z
-                                .ServiceLife = Calculate_ServiceLife(z)
+                                .Gage = Gage
+                                .ServiceLife = Calculate_ServiceLife(Gage)
                                 .Structural_Dimension = FrmMain.txt_Diameter.Text
                                 .Passed_Structural = True
                             ElseIf Rib_Dia >= 96 And Rib_Dia <= 108 Then
@@ -560,7 +560,7 @@ Public Class Galvanized_Steel
                             Exit Do
                     End Select
                 End With
-                z -= 2
+                Gage -= 2
             Loop
             Return Sendback
         End If

@@ -1,6 +1,6 @@
 Public NotInheritable Class SplashScreen1
 
-    Private Sub SplashScreen2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set the title of the application.
         If My.Application.Info.Title <> "" Then
             ApplicationTitle.Text = My.Application.Info.Title

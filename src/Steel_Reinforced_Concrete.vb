@@ -6,8 +6,8 @@
 Public Class Steel_Reinforced_Concrete
 	Public Shared Function Gage_Calculations() As Environmental_Results
 		Dim Results As New Environmental_Results
-		Dim SRC_Gauge As Single
-		Dim SRC_Wall As Single
+		Dim SRC_SacksofCement As Single
+		Dim SRC_WaterRatio As Single
 		Dim EC As Integer = 0
 		Dim MinThick As Double = 0
 
@@ -41,8 +41,8 @@ Public Class Steel_Reinforced_Concrete
 					MinThick = 0.75
 				End If
 			End If
-			SRC_Gauge = CSng(My.Settings.SacksofCement)
-			SRC_Wall = CSng(My.Settings.WaterRatio)
+			SRC_SacksofCement = CSng(My.Settings.SacksofCement)
+			SRC_WaterRatio = CSng(My.Settings.WaterRatio)
 			Dim SRC_Thickness As Double = CDbl(MinThick)
 			Dim SRC_ESNaCload As Integer = CInt(FrmMain.txt_Chlorides.Text)
 			Dim SRC_ESNa2SO4load As Integer = CInt(FrmMain.txt_Sulfates.Text)
@@ -55,8 +55,8 @@ Public Class Steel_Reinforced_Concrete
 					' EC is Integer, so the Double result is rounded on assignment. A pH of 1
 					' makes the subtracted term 4.22 × 10^10, and zero chlorides gives infinity;
 					' both overflow Integer and land in the Catch.
-					EC = 1000 * ((1.107 ^ SRC_Gauge) * (SRC_Gauge ^ 0.717) * (SRC_Thickness ^ 1.22) *
-							   (SRC_ESNaCload ^ -0.37) * (SRC_Wall ^ -0.631)) - (4.22 * 10 ^ 10) * (SRC_ESH2SO4load ^ -14.1) -
+					EC = 1000 * ((1.107 ^ SRC_SacksofCement) * (SRC_SacksofCement ^ 0.717) * (SRC_Thickness ^ 1.22) *
+							   (SRC_ESNaCload ^ -0.37) * (SRC_WaterRatio ^ -0.631)) - (4.22 * 10 ^ 10) * (SRC_ESH2SO4load ^ -14.1) -
 							   (0.00294 * SRC_ESNa2SO4load) + 4.41
 					Results.Pipe_Result = ", Typical Dry Cast"
 
