@@ -178,7 +178,7 @@ Public Class Aluminized_Steel
         ' Cutting the text at the decimal point drops the fraction, truncating toward zero rather
         ' than rounding. At pH 7.5 and resistivity 5000, the multiplier is 97.65, so gauge 14
         ' gives 97.65 × 1.3 = 126.95 and becomes 126. A multiplier of −2.3 becomes −2.
-        Dim Total As Integer = CStr(pH_Multi * GageThickness).Split(CChar("."))(0)
+        Dim Total As Integer = CStr(pH_Multi * GageThickness).Split("."c)(0)
 
         ' Service life is capped at 360 years, so a requirement above 360 can never be met.
         If Total > 360 Then

@@ -77,7 +77,7 @@ Partial Public Class Cover
                     Case Is = "Rigid"
                         ' This result passes through Single, so only about seven significant
                         ' digits survive.
-                        L_Cover = CDec(CSng(Base_Cover_Int) - (CSng(CDec(Sendback.Structural_Dimension)) + Sendback.GageInches) - CSng(Pavement_Cover_Int))
+                        L_Cover = CDec(CSng(Base_Cover_Int) - (CSng(Sendback.Structural_Dimension) + Sendback.GageInches) - CSng(Pavement_Cover_Int))
                         Exit Select
 
                     Case Is = "Flex"

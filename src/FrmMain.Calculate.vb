@@ -225,7 +225,6 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub Start()
         Dim indx As Integer
-        Dim x2 As Boolean = True
         Select Case StructuralCheck.Checked
             Case False
                 ' With the structural check off, Errors(5) and Errors(6) are ignored. Cancel
@@ -235,8 +234,7 @@ Partial Public Class FrmMain
                     If MsgBox("Some values are suspect, please review values highlighted in red" & vbNewLine & vbNewLine & _
                               "Do you want to continue with the entered values", MsgBoxStyle.OkCancel, "Suspect Values") = MsgBoxResult.Cancel Then Exit Sub
                 End If
-            ' x2 is always True, so this branch is the ticked case.
-            Case x2
+            Case True
                 If Errors(0) = True Or Errors(1) = True Or Errors(2) = True Or Errors(3) = True Or Errors(4) = True Or Errors(5) = True Or Errors(6) = True Then
                     If MsgBox("Some values are suspect, please review values highlighted in red" & vbNewLine & vbNewLine & _
                               "Do you want to continue with the entered values", MsgBoxStyle.OkCancel, "Suspect Values") = MsgBoxResult.Cancel Then Exit Sub

@@ -194,17 +194,13 @@ Partial Public Class FrmMain
 
     Private Sub CalculateData()
 
-        Dim Mt As Single = 0
-
         'Most of the work is done inside the property procedures
         'of this form. The following
         'code simply stores the data from the form into them.
 
-        Mt = CSng(MtTextBox.Text)
-
         ' Assigning through the property, rather than the field, triggers the result calculation
         ' and rewrites MtTextBox in CStr form.
-        AnalysisCasing = Mt
+        AnalysisCasing = CSng(MtTextBox.Text)
 
     End Sub
 
@@ -263,7 +259,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(text, FontDocumentTitle, Brushes.Black, New RectangleF(leftMargin + 85, yPos, pageWidth - 75, FontDocumentTitle.Height), sfCentered)
         yPos = yPos + FontDocumentTitle.Height + 5
 
-        text = "Version " & Application.ProductVersion.ToString
+        text = "Version " & Application.ProductVersion
         e.Graphics.DrawString(text, FontDocumentTitle, Brushes.Black, New RectangleF(leftMargin + 130, yPos, pageWidth - 125, FontDocumentTitle.Height), sfCentered)
         yPos = yPos + FontDocumentTitle.Height + 5
 
@@ -292,7 +288,7 @@ Partial Public Class FrmMain
             text = "Project Name:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.ProjectName, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -300,7 +296,7 @@ Partial Public Class FrmMain
             text = "FM #:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.FMNumber, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -308,7 +304,7 @@ Partial Public Class FrmMain
             text = "Section Number:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.SectionNumber, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -316,7 +312,7 @@ Partial Public Class FrmMain
             text = "Structure Number:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.StructureNumber, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -324,7 +320,7 @@ Partial Public Class FrmMain
             text = "Structure Station:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.Station, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -332,7 +328,7 @@ Partial Public Class FrmMain
             text = "Boring Number/Location:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.BoringNumberLocation, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -340,7 +336,7 @@ Partial Public Class FrmMain
             text = "County:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.County, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -348,7 +344,7 @@ Partial Public Class FrmMain
             text = "Designer:"
             e.Graphics.DrawString(text, FontRegular, Brushes.Black, leftMargin, yHeader)
             e.Graphics.DrawString(My.Settings.Designer, FontRegular, Brushes.Black, leftMargin + IndentSpacing, yHeader)
-            yHeader = yHeader + CSng(FontRegular.Height)
+            yHeader = yHeader + FontRegular.Height
             headersPrinted = True
         End If
 
@@ -377,7 +373,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(AnalysisServiceLife.ToString, FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 5
+        yHeader = yHeader + FontResult.Height + 5
 
         '===========================================
         'Gage
@@ -386,7 +382,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(AnalysisGage.ToString, FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 25
+        yHeader = yHeader + FontResult.Height + 25
 
 
 #End Region
@@ -405,7 +401,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(AnalysisServiceLife.ToString, FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 5
+        yHeader = yHeader + FontResult.Height + 5
 
         '===========================================
         'Service Life 
@@ -414,7 +410,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString((AnalysisServiceLife - 10).ToString, FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 25
+        yHeader = yHeader + FontResult.Height + 25
 
 #End Region
 
@@ -429,7 +425,7 @@ Partial Public Class FrmMain
         'Pitting Rate Equation
         text = "Pitting Rate (inches/year) = Gage Thickness/Service Life"
         e.Graphics.DrawString(text, FontResult, Brushes.Black, leftMargin + 50, yHeader)
-        yHeader = yHeader + CSng(FontResult.Height) + 5
+        yHeader = yHeader + FontResult.Height + 5
 
         '===========================================
         'Gage 
@@ -438,7 +434,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(CStr(returnGageThickness(CInt(AnalysisGage))), FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 5
+        yHeader = yHeader + FontResult.Height + 5
 
         '===========================================
         'Service Life 
@@ -449,7 +445,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString((AnalysisServiceLife - 10).ToString, FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 5
+        yHeader = yHeader + FontResult.Height + 5
 
 
         '===========================================
@@ -461,7 +457,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(Format$((returnGageThickness(CInt(AnalysisGage))) / (AnalysisServiceLife - 10), "n6"), FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 25
+        yHeader = yHeader + FontResult.Height + 25
 
 
 #End Region
@@ -480,7 +476,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(AnalysisCasing.ToString, FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 5
+        yHeader = yHeader + FontResult.Height + 5
 
         '===========================================
         'Pitting Rate 
@@ -489,7 +485,7 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(Format$((returnGageThickness(CInt(AnalysisGage))) / (AnalysisServiceLife - 10), "n6"), FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 5
+        yHeader = yHeader + FontResult.Height + 5
 
         '==================================================
 
@@ -501,7 +497,7 @@ Partial Public Class FrmMain
                                         FontResult, Brushes.Black, leftMargin + 350, yHeader)
         '   Output Box
         e.Graphics.DrawRectangle(Pens.Black, New Drawing.Rectangle(CInt(leftMargin + 349), CInt(yHeader - 1), 80, 19))
-        yHeader = yHeader + CSng(FontResult.Height) + 25
+        yHeader = yHeader + FontResult.Height + 25
 
 
 #End Region
@@ -558,7 +554,7 @@ Partial Public Class FrmMain
         B = New Bitmap(170, 145)
         ' 150 dpi sets how large the point-sized fonts render on the fixed canvas. Changing it
         ' changes the label size relative to the lines.
-        B.SetResolution(CSng(150), CSng(150))
+        B.SetResolution(150, 150)
 
         G = Graphics.FromImage(B)
         ' When the structural check is off, only the background colour is returned, with no layers

@@ -43,7 +43,7 @@ Partial Public Class FrmMain
                 Me.Label23.Visible = True
             End If
         ElseIf Not IsNumeric(PavementThickness.Text) Then
-            PavementThickness.Text = CStr(0)
+            PavementThickness.Text = "0"
         End If
     End Sub
 

@@ -188,7 +188,7 @@ Partial Public Class FrmMain
 
     Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The product version is appended to the designer caption on every start.
-        Me.Text = Me.Text & Application.ProductVersion.ToString
+        Me.Text = Me.Text & Application.ProductVersion
         Load_Settings()
     End Sub
 

@@ -4,8 +4,7 @@ Public Class PrinterPages
     ''' Returns a new, unconfigured PrintDocument on each call.
     ''' </summary>
     Public Function Ppage() As Printing.PrintDocument
-        Dim doFirstPage As New Printing.PrintDocument
-        Return doFirstPage
+        Return New Printing.PrintDocument
     End Function
 
 End Class

@@ -43,7 +43,6 @@ Public Class Steel_Reinforced_Concrete
 			End If
 			SRC_SacksofCement = CSng(My.Settings.SacksofCement)
 			SRC_WaterRatio = CSng(My.Settings.WaterRatio)
-			Dim SRC_Thickness As Double = CDbl(MinThick)
 			Dim SRC_ESNaCload As Integer = CInt(FrmMain.txt_Chlorides.Text)
 			Dim SRC_ESNa2SO4load As Integer = CInt(FrmMain.txt_Sulfates.Text)
 			' CInt rounds pH to a whole number (4.5 becomes 4, 5.5 becomes 6) before it enters the
@@ -55,13 +54,13 @@ Public Class Steel_Reinforced_Concrete
 					' EC is Integer, so the Double result is rounded on assignment. A pH of 1
 					' makes the subtracted term 4.22 × 10^10, and zero chlorides gives infinity;
 					' both overflow Integer and land in the Catch.
-					EC = 1000 * ((1.107 ^ SRC_SacksofCement) * (SRC_SacksofCement ^ 0.717) * (SRC_Thickness ^ 1.22) *
+					EC = 1000 * ((1.107 ^ SRC_SacksofCement) * (SRC_SacksofCement ^ 0.717) * (MinThick ^ 1.22) *
 							   (SRC_ESNaCload ^ -0.37) * (SRC_WaterRatio ^ -0.631)) - (4.22 * 10 ^ 10) * (SRC_ESH2SO4load ^ -14.1) -
 							   (0.00294 * SRC_ESNa2SO4load) + 4.41
 					Results.Pipe_Result = ", Typical Dry Cast"
 
 				Case Is > 72
-					EC = (1201.19 * SRC_Thickness ^ 1.22) * (CInt(FrmMain.txt_Chlorides.Text) ^ -0.37) -
+					EC = (1201.19 * MinThick ^ 1.22) * (CInt(FrmMain.txt_Chlorides.Text) ^ -0.37) -
 							   (0.00294 * CInt(FrmMain.txt_Sulfates.Text)) - 4.22 * 10 ^ 10 *
 							   CDbl(FrmMain.txt_pH.Text) ^ -14.1 + 4.41
 					Results.Pipe_Result = ", Typical Wet Cast"
