@@ -458,7 +458,7 @@ Partial Public Class FrmMain
         With Message.TextBox1
             If Not Sendback(ListView1.SelectedItems(0).Index).Pipe_Type = Nothing Then
                 Dim findD As String = Sendback(ListView1.SelectedItems(0).Index).Pipe_Type 'found this line is not in messagebox but this is the variable that shows what this design is i.e. North Illinois River 12 x 8
-                .Text &= findD & Chr(13) & Chr(10) & Chr(13) & Chr(10)
+                .Text &= findD & vbCrLf & vbCrLf
                 ' Each block appends its text and then selects it with Find to apply a font.
                 ' Alignment set on a selection applies to its whole paragraph.
                 .Select(.Find(findD), Len(findD))
@@ -467,7 +467,7 @@ Partial Public Class FrmMain
             End If
             If Not Sendback(ListView1.SelectedItems(0).Index).MessageBoxText = Nothing Then
                 Dim findE As String = Sendback(ListView1.SelectedItems(0).Index).MessageBoxText
-                .AppendText(findE + Chr(13) + Chr(10))
+                .AppendText(findE + vbCrLf)
                 .Select(.Find(findE), Len(findE))
                 .SelectionFont = Font1
             End If
@@ -478,7 +478,7 @@ Partial Public Class FrmMain
                 .Select(.Find("Pipe Gage: "), Len("Pipe Gage: "))
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
-                .AppendText(Chr(9) + Chr(9) + Chr(9) + findD + Chr(13) + Chr(10))
+                .AppendText(vbTab + vbTab + vbTab + findD + vbCrLf)
                 .Select(.Find(findD, RichTextBoxFinds.Reverse), Len(findD))
                 .SelectionFont = Font1
             End If
@@ -488,7 +488,7 @@ Partial Public Class FrmMain
                 .Select(.Find("Pipe Diameter: "), Len("Pipe Diameter: "))
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
-                .AppendText(Chr(9) + Chr(9) + findD + Chr(13) + Chr(10))
+                .AppendText(vbTab + vbTab + findD + vbCrLf)
                 .Select(.Find(findD, RichTextBoxFinds.Reverse), Len(findD))
                 .SelectionFont = Font1
             End If
@@ -499,27 +499,27 @@ Partial Public Class FrmMain
                 .Select(.Find("Estimated Service Life: "), Len("Estimated Service Life: "))
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
-                .AppendText(Chr(9) + findD + Chr(13) + Chr(10))
+                .AppendText(vbTab + findD + vbCrLf)
                 .Select(.Find(findD, RichTextBoxFinds.Reverse), Len(findD))
                 .SelectionFont = Font1
             End If
             If Not Sendback(ListView1.SelectedItems(0).Index).Environmental_SpecialNote = Nothing Then
                 Dim findd As String = Sendback(ListView1.SelectedItems(0).Index).Environmental_SpecialNote
-                .AppendText("Environmental Note: " & Chr(13) & Chr(10))
+                .AppendText("Environmental Note: " & vbCrLf)
                 .Select(.Find("Environmental Note: "), Len("Environmental Note: "))
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
-                .AppendText(findd & Chr(13) & Chr(10))
+                .AppendText(findd & vbCrLf)
                 .Select(.Find(findd), Len(findd))
                 .SelectionFont = Font1
             End If
             If Not Sendback(ListView1.SelectedItems(0).Index).Structural_Warning = Nothing Then
                 Dim findd As String = Sendback(ListView1.SelectedItems(0).Index).Structural_Warning
-                .AppendText("Structural Note: " & Chr(13) & Chr(10))
+                .AppendText("Structural Note: " & vbCrLf)
                 .Select(.Find("Structural Note: "), Len("Structural Note: "))
                 .SelectionAlignment = HorizontalAlignment.Left
                 .SelectionFont = Font
-                .AppendText(findd & Chr(13) & Chr(10))
+                .AppendText(findd & vbCrLf)
                 .Select(.Find(findd), Len(findd))
                 .SelectionFont = Font1
             End If
@@ -531,17 +531,17 @@ Partial Public Class FrmMain
                     .Select(.Find("Concrete Class: "), Len("Concrete Class: "))
                     .SelectionAlignment = HorizontalAlignment.Left
                     .SelectionFont = Font
-                    .AppendText(Chr(9) + Chr(9) + findd & Chr(13) + Chr(10))
+                    .AppendText(vbTab + vbTab + findd & vbCrLf)
                     .Select(.Find(findd), Len(findd) + 1)
                     .SelectionFont = Font1
                     ' The sacks and water ratio are read from the current settings when the item
                     ' is opened.
-                    .AppendText("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete" & Chr(13) & Chr(10))
+                    .AppendText("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete" & vbCrLf)
                     .Select(.Find("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"), Len("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"))
                     .SelectionFont = Font1
 
                 Else
-                    .AppendText("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete" & Chr(13) & Chr(10))
+                    .AppendText("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete" & vbCrLf)
                     .Select(.Find("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"), Len("Results are based on " & My.Settings.SacksofCement & " sacks of cement and a total water ratio (including water in aggregate) of " & My.Settings.WaterRatio & "%, not nessesary the right values for the concrete class choosen, to change the values go to settings and then concrete"))
                     .SelectionFont = Font1
                 End If

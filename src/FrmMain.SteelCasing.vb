@@ -185,7 +185,7 @@ Partial Public Class FrmMain
 
         'Make sure the user hit enter
         'And that the textbox holds a number
-        If (e.KeyChar = Microsoft.VisualBasic.ChrW(13) And IsNumeric(MtTextBox.Text)) Then
+        If (e.KeyChar = ControlChars.Cr And IsNumeric(MtTextBox.Text)) Then
 
             'Calculate the TM.
             CalculateData()
@@ -517,7 +517,7 @@ Partial Public Class FrmMain
 
 
     Private Sub SlTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SlTextBox.KeyPress
-        If (e.KeyChar = Microsoft.VisualBasic.ChrW(13)) Then
+        If (e.KeyChar = ControlChars.Cr) Then
             btnOK_Click(sender, e)
         End If
     End Sub

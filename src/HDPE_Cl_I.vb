@@ -123,16 +123,16 @@ Public Class HDPE_Cl_I
             Case Else
                 Max_Result.Passed_Environmental = False
                 Max_Result.Pipe_Result = "UNAVAILABLE in this size"
-                ' Chr(34) is a double quote used as the inch mark, giving for example: HDPE
+                ' ControlChars.Quote is the inch mark, giving for example: HDPE
                 ' unavailable in this size. Diameter = 20".
-                Max_Result.MessageBoxText = Max_Result.Structural_Type + " " + Max_Result.Pipe_Result.ToLower + ". Diameter = " + FrmMain.txt_Diameter.Text + Chr(34) + "."
+                Max_Result.MessageBoxText = Max_Result.Structural_Type + " " + Max_Result.Pipe_Result.ToLower + ". Diameter = " + FrmMain.txt_Diameter.Text + ControlChars.Quote + "."
                 Return Max_Result
             End Select
         Else
             ' Failure paths set neither GageInches nor Passed_Structural.
             Max_Result.Passed_Environmental = False
             Max_Result.Pipe_Result = "CANNOT be used"
-            Max_Result.MessageBoxText = Max_Result.Structural_Type + " " + Max_Result.Pipe_Result.ToLower + ". Diameter = " + FrmMain.txt_Diameter.Text + Chr(34) + "."
+            Max_Result.MessageBoxText = Max_Result.Structural_Type + " " + Max_Result.Pipe_Result.ToLower + ". Diameter = " + FrmMain.txt_Diameter.Text + ControlChars.Quote + "."
             Return Max_Result
         End If
     End Function

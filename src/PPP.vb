@@ -54,7 +54,7 @@ Public Class PPP
     Private Shared Function failedEnvironmental(ByVal message As String, ByVal sendBack As Environmental_Results) As Environmental_Results
         sendBack.Passed_Environmental = False
         sendBack.Pipe_Result = message
-        sendBack.MessageBoxText = sendBack.Structural_Type + " " + sendBack.Pipe_Result.ToLower + ". Diameter = " + FrmMain.txt_Diameter.Text + Chr(34) + "."
+        sendBack.MessageBoxText = sendBack.Structural_Type + " " + sendBack.Pipe_Result.ToLower + ". Diameter = " + FrmMain.txt_Diameter.Text + ControlChars.Quote + "."
         Return sendBack
     End Function
 
