@@ -341,7 +341,6 @@ Partial Public Class FrmMain
 
         'following code takes null values from sendback out of its database
         Dim EnviroResults As New List(Of Environmental_Results)()
-        ' Visual Basic .NET code
         For indx As Integer = LBound(Sendback) To UBound(Sendback)
             ' An entry is dropped only when Structural_Type, Pipe_Type and Pipe_Result are all Nothing.
             ' That covers placeholder slots no calculation replaced, such as index 10 when

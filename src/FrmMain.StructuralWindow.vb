@@ -4,8 +4,6 @@ Option Explicit On
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Private Sub CloseSTWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseSTWindow.Click
         ' Any text that is not numeric, including empty, goes to the ElseIf. There it is set to
         ' "0" and the panel stays open, so a second click shows the summary.

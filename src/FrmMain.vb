@@ -16,6 +16,7 @@ Partial Public Class FrmMain
     Dim _Elliptical As Boolean
     Dim _Pitch As Integer
 
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
